@@ -1,0 +1,55 @@
+Partial Class mychecksums
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Column20 As DataGridViewTextBoxColumn
+    Friend WithEvents show_advanced_options_on_tabs As System.Windows.Forms.CheckBox
+    Friend WithEvents SetSelectToOnlyFoldersMissingAGeneratedFileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SetSelectToOnlyFoldersWithAGeneratedFileNotMatchingTheFolderNameToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SetSelectToOnlyFoldersWhereTheFolderNameIsNotInTheDatabaseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SetSelectToOnlyFoldersWithNoMessageToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToggleSelectValueToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents load_by_volume As System.Windows.Forms.Button
+    Friend WithEvents DataGridView7 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column38 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column39 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ContextMenuStrip4 As ContextMenuStrip
+    Friend WithEvents ShowAllFoldersInDatabaseForThisVolumeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DeleteAllFoldersInDatabaseForThisVolumeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents volume_cnt As System.Windows.Forms.Label
+    Friend WithEvents cncl_view_volume As System.Windows.Forms.Button
+    Friend WithEvents volume_tot As System.Windows.Forms.Label
+    Friend WithEvents SetSelectToOnlyFoldersWithVolumeOfCurrentRowToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenFolderInWindowsExplorerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenFoldernameOfCurrentRowInWindowsExplorerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip5 As ContextMenuStrip
+    Friend WithEvents JumpToViewDBUsingFoldernameOfCurrentRowToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OpenFoldernameOfCurrentRowInWindowsExplorerToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents date_fmt_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Column22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column26 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column27 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column28 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents Column36 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column41 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column37 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column25 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column29 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents generated As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column40 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column42 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ovr_vol As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ovr_subfld As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,458 @@
+Imports System.IO
+
+Partial Public Class mychecksums
+    Inherits System.Windows.Forms.Form
+
+
+    Private Const gen_header_1 As String = ";generated at: "
+
+
+    Sub load_grid_add_folder(ByVal fld As String, ByRef cnt As Long, _
+                ByRef err_cnt As Long, ByRef mode As String, ByVal grid3_row As Long)
+
+
+        Dim fld_file_list As String = ""
+
+        Dim oldest_file_date As Date
+        Dim newest_file_date As Date
+        Dim tot_cnt_listed As Long
+        Dim tot_cnt_checked As Long
+        Dim tot_cnt As Long
+        Dim name_of_generated_file As String
+
+        Dim ms_direct_gen As Long
+        Dim ms_gen_ok As Long
+        Dim new_gen_file As Long
+        Dim gen_in_other_fld As Long
+
+        Dim fld_root As String
+        Dim fld_root_cs As String
+        Dim gen_at_db As String
+        Dim gen_by_db As String
+        Dim mc_v_db As String
+
+        Dim load_db As Long
+
+        Dim fld_orig_db As String
+
+
+        Const sys_vol As String = "System Volume Information"
+        Const recycle_bin As String = "$RECYCLE.BIN"
+        Dim err_msg As String
+        Dim all_folder_files_gth As String
+        Dim ta_cksm As MyChecksumsDataSet1TableAdapters.checksumsTableAdapter
+        Dim fld_date_to_use As Date
+        Dim current_date As Date
+        Dim tot_cnt_files_direct_in_folder As Long
+
+        fld_root = strip_fld_root(fld)
+        ' Folders whose root name is sys_vol or recycle_bin are skipped entirely. No row is added
+        ' and no error is counted.
+        If fld_root = sys_vol Or fld_root = recycle_bin Then
+        Else
+
+            tot_cnt = 0
+            current_date = Now()
+            oldest_file_date = current_date.AddYears(-100)
+
+            newest_file_date = current_date.AddYears(max_info)
+            tot_cnt_listed = 0
+            tot_cnt_checked = 0
+            tot_cnt_files_direct_in_folder = 0
+
+
+            ' The VB bound is inclusive, so each array has 10001 slots and arr_chks has 101.
+            Dim arr_fl(10000) As String
+            Dim arr_fl_gen(10000) As String
+            Dim arr_fle_date(10000) As String
+            Dim arr_fle_date_gen(10000) As String
+            Dim arr_fle_size(10000) As Long
+            Dim arr_fle_size_gen(10000) As Long
+            Dim arr_chks(100) As String
+
+            err_msg = ""
+            Dim ta_folders As New MyChecksumsDataSet1TableAdapters.foldersTableAdapter
+            ta_cksm = New MyChecksumsDataSet1TableAdapters.checksumsTableAdapter
+            Dim ta_info As New MyChecksumsInfoDataSet1TableAdapters.InfoTableAdapter
+            Dim md5_out As String = ""
+            Dim md5_err As String = ""
+
+            fld_file_list = ""
+            new_gen_file = 0
+
+
+            ms_direct_gen = 0
+            ms_gen_ok = 0
+            gen_in_other_fld = 0
+
+            all_folder_files_gth = ""
+            Dim fl As String
+            Try
+
+                For Each fl In My.Computer.FileSystem.GetFiles(fld)
+
+                    If cncl.Text = "Canceled" Then Exit For
+
+
+                    ' fld is passed even for files in subfolders, so all files found count toward
+                    ' this one folder's totals.
+                    load_grid_add_folder_file(fl, err_msg, cnt, fld, tot_cnt, _
+                        tot_cnt_files_direct_in_folder, oldest_file_date, tot_cnt_listed, _
+                        tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, arr_fle_size, arr_fle_size_gen, _
+                        arr_chks, mode, fld_file_list, ms_direct_gen, ms_gen_ok, newest_file_date, grid3_row)
+
+                Next
+
+            Catch ex As Exception
+                add_to_err_list(err_msg, "error: " & ex.Message)
+            End Try
+
+            ' Each level has its own Try. An unreadable subfolder logs its message and the scan
+            ' goes on with the next sibling.
+            Try
+
+                For Each fld1 In My.Computer.FileSystem.GetDirectories(fld)
+
+                    If cncl.Text = "Canceled" Then Exit For
+                    Try
+
+                        For Each fl In My.Computer.FileSystem.GetFiles(fld1)
+
+                            If cncl.Text = "Canceled" Then Exit For
+
+                            load_grid_add_folder_file(fl, err_msg, cnt, fld, tot_cnt, _
+                                tot_cnt_files_direct_in_folder, oldest_file_date, tot_cnt_listed, _
+                                tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, arr_fle_size, arr_fle_size_gen, _
+                                arr_chks, mode, fld_file_list, ms_direct_gen, ms_gen_ok, newest_file_date, grid3_row)
+
+                        Next
+
+
+                        Try
+
+                            For Each fld2 In My.Computer.FileSystem.GetDirectories(fld1)
+
+                                If cncl.Text = "Canceled" Then Exit For
+
+                                Try
+
+                                    For Each fl In My.Computer.FileSystem.GetFiles(fld2)
+
+                                        If cncl.Text = "Canceled" Then Exit For
+
+                                        load_grid_add_folder_file(fl, err_msg, cnt, fld, tot_cnt, _
+                                            tot_cnt_files_direct_in_folder, oldest_file_date, tot_cnt_listed, _
+                                            tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, arr_fle_size, arr_fle_size_gen, _
+                                            arr_chks, mode, fld_file_list, ms_direct_gen, ms_gen_ok, newest_file_date, grid3_row)
+
+                                    Next
+
+
+                                    Try
+
+                                        For Each fld3 In My.Computer.FileSystem.GetDirectories(fld2)
+
+                                            If cncl.Text = "Canceled" Then Exit For
+
+                                            ' One message is added for each folder found at the
+                                            ' third subfolder level. Files there and below are
+                                            ' never read.
+                                            add_to_err_list(err_msg, "folder has too many subfolder levels - only looking at files in first 4 levels")
+
+
+                                        Next
+
+                                    Catch ex As Exception
+                                        add_to_err_list(err_msg, "error: " & ex.Message)
+                                    End Try
+
+
+                                Catch ex As Exception
+                                    add_to_err_list(err_msg, "error: " & ex.Message)
+                                End Try
+
+                            Next
+
+                        Catch ex As Exception
+                            add_to_err_list(err_msg, "error: " & ex.Message)
+                        End Try
+
+
+                    Catch ex As Exception
+                        add_to_err_list(err_msg, "error: " & ex.Message)
+                    End Try
+
+
+                Next
+
+
+            Catch ex As Exception
+                add_to_err_list(err_msg, "error: " & ex.Message)
+            End Try
+
+            If cncl.Text = "Canceled" Then Exit Sub
+
+            Select Case mode
+
+                Case "load_grid", "load_db", "load_info_file"
+
+                    ' When no generated file was found in the folder itself, the copy in
+                    ' work_folder\generated_files is read instead. "gen_cs" does not do this.
+                    If ms_direct_gen = 0 Then
+
+                        name_of_generated_file = work_folder & "\" & generated_files_folder & "\" _
+                            & strip_fld_root(fld) & mc_suffix
+
+                        If My.Computer.FileSystem.FileExists(name_of_generated_file) = True Then
+
+                            load_grid_add_folder_file(name_of_generated_file, err_msg, cnt, fld, tot_cnt, _
+                                tot_cnt_files_direct_in_folder, oldest_file_date, tot_cnt_listed, _
+                                tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, arr_fle_size, arr_fle_size_gen, _
+                                arr_chks, mode, fld_file_list, ms_direct_gen, ms_gen_ok, newest_file_date, grid3_row)
+
+                        End If
+
+                    End If
+
+            End Select
+
+            Select Case mode
+
+                Case "load_grid"
+
+
+                    fld_root = strip_fld_root(fld)
+
+                    gen_at_db = "" : gen_by_db = "" : mc_v_db = "" : fld_root_cs = "" : fld_orig_db = ""
+                    load_db = 0
+
+                    Try
+                        ' Only the first matching row is used. Columns by index: 2 generated-at, 3
+                        ' load flag, 4 cs, 5 version, 6 generated-by, 7 original folder. If CDate
+                        ' throws, the values after it stay empty.
+                        Dim dt_gth As DataTable = ta_folders.GetDataForFolderName(fld_root)
+                        If dt_gth.Rows.Count > 0 Then
+                            gen_at_db = Format(CDate(dt_gth.Rows(0)(2).ToString), date_fmt_combo.Text)
+                            gen_by_db = dt_gth.Rows(0)(6).ToString
+                            mc_v_db = dt_gth.Rows(0)(5).ToString
+                            fld_root_cs = dt_gth.Rows(0)(4).ToString
+                            fld_orig_db = dt_gth.Rows(0)(7).ToString
+
+                            ' A Boolean column gives "True" from ToString. -1 is VB's True value.
+                            If dt_gth.Rows(0)(3).ToString = "True" Then _
+                                load_db = -1
+                            tot_folders_db = tot_folders_db + 1
+                        End If
+                    Catch ex As Exception
+                        add_to_err_list(err_msg, "error: " & ex.Message)
+                    End Try
+
+                    ' If no file changed the sentinel, the newest date is shown instead.
+                    If oldest_file_date = current_date.AddYears(-100) Then
+                        fld_date_to_use = newest_file_date
+                    Else
+                        fld_date_to_use = oldest_file_date
+                    End If
+
+
+                    With DataGridView3.Rows
+
+                        ' The order must match the grid columns. err_msg lands at 14
+                        ' (dgv3_col_msg) and fld at 15 (dgv3_col_fn). Format(0, "#") gives "", so
+                        ' zero counts show as blank cells.
+                        .Add(True, strip_fld_root(fld), Format(fld_date_to_use, date_fmt_combo.Text), _
+                            Format(tot_cnt_files_direct_in_folder, "#"), Format(tot_cnt, "#"), Format(tot_cnt_listed, "#"), _
+                            Format(tot_cnt_checked, "#"), ms_direct_gen, gen_at_db, gen_by_db, _
+                            mc_v_db, fld_root_cs, load_db, fld_orig_db, _
+                              err_msg, fld)
+
+                        tot_folders = tot_folders + 1
+
+                    End With
+
+                    cnt = cnt + 1
+
+                    ' Cells are highlighted when listed (5) or checked (6) differ from the total,
+                    ' when there are no files (4) or none directly in the folder (3), and when a
+                    ' generated file exists directly in the folder but ms_gen_ok stayed 0 (7).
+                    If tot_cnt <> tot_cnt_listed Then
+                        DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(5).Style.BackColor = Color.PeachPuff
+                    End If
+
+                    If tot_cnt <> tot_cnt_checked Then
+                        DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(6).Style.BackColor = Color.PeachPuff
+                    End If
+
+                    If tot_cnt = 0 Then
+                        DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(4).Style.BackColor = Color.PeachPuff
+                    End If
+
+                    If tot_cnt_files_direct_in_folder = 0 Then
+                        DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(3).Style.BackColor = Color.PeachPuff
+                    End If
+
+                    If ms_gen_ok = 0 And ms_direct_gen = -1 Then
+                        DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(7).Style.BackColor = Color.PeachPuff
+                    End If
+
+                Case "load_db"
+
+
+                    If oldest_file_date = current_date.AddYears(-100) Then
+                        fld_date_to_use = newest_file_date
+                    Else
+                        fld_date_to_use = oldest_file_date
+                    End If
+
+                    load_db_for_folder(fld, err_msg, tot_cnt_files_direct_in_folder, fld_date_to_use, _
+                        tot_cnt_listed, tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, _
+                        arr_fle_size, arr_fle_size_gen, arr_chks, fld_file_list, ms_direct_gen, ta_folders, ta_cksm, ta_info, _
+                        grid3_row)
+
+
+                    If err_msg > "" Then
+                        DataGridView3.Rows(grid3_row).Cells(dgv3_col_msg).Value = err_msg
+                    End If
+
+
+                Case "gen_cs"
+
+                    ' Any error from the scan means no checksum file is written for this folder.
+                    If err_msg > "" Then
+                    Else
+
+                        label_fld.Text = fld
+                        label_file.Text = "md5deep"
+                        Application.DoEvents()
+
+
+                        Try
+
+
+                            Dim sh As New Process
+                            sh.StartInfo.CreateNoWindow = True
+                            sh.StartInfo.RedirectStandardInput = True
+                            sh.StartInfo.UseShellExecute = False
+                            sh.StartInfo.RedirectStandardOutput = True
+                            sh.StartInfo.RedirectStandardError = True
+                            sh.StartInfo.FileName = work_folder & "\md5deep.exe"
+                            sh.StartInfo.WorkingDirectory = fld
+
+                            ' md5deep runs inside fld, so it lists all its subfolders with paths
+                            ' relative to fld.
+                            sh.StartInfo.Arguments = "-rl *.*"
+
+                            sh.Start()
+
+                            ' If the process cannot start, the exception is swallowed and md5_out
+                            ' stays "". The file is still written, with the header and
+                            ' fld_file_list only.
+                            md5_out = sh.StandardOutput.ReadToEnd()
+                            md5_err = sh.StandardError.ReadToEnd()
+
+                            sh.WaitForExit()
+                            sh.Close()
+
+
+                        Catch ex As Exception
+
+                        End Try
+
+                        Application.DoEvents()
+
+                        ' The layout is three header lines, a blank line, the md5deep output, then
+                        ' fld_file_list.
+                        all_folder_files_gth = gen_header_1 & Format(Now, "MM/dd/yy hh:mm:ss") & vbCrLf & _
+                            ";for folder: " & strip_fld_root(fld) & vbCrLf & _
+                            ";by mychecksums.exe - http://groups.example/group/checksums" & vbCrLf & vbCrLf & _
+                            md5_out & vbCrLf & fld_file_list
+
+
+                        ' The file goes into the folder itself unless the box is checked. If
+                        ' writing there fails, it goes to the central folder instead.
+                        If put_gen_in_other_folder.Checked = True Then
+                            gen_in_other_fld = -1
+                        Else
+                            Try
+
+                                ' This check must run before CreateText, which overwrites an
+                                ' existing file.
+                                If File.Exists(fld & "\" & strip_fld_root(fld) & mc_suffix) = True Then
+                                    new_gen_file = 0
+                                Else
+                                    new_gen_file = -1
+                                End If
+
+                                Dim sw_for_generated As StreamWriter
+                                sw_for_generated = File.CreateText(fld & "\" & strip_fld_root(fld) & mc_suffix)
+                                sw_for_generated.Write(all_folder_files_gth)
+                                sw_for_generated.Close()
+
+                                DataGridView3.Rows(grid3_row).Cells(7).Value = True
+
+                                If new_gen_file = -1 Then
+                                    ' The cell may be blank, from Format "#". Val("") is 0, so a
+                                    ' blank becomes 1.
+                                    DataGridView3.Rows(grid3_row).Cells(3).Value = _
+                                        Val(CStr(DataGridView3.Rows(grid3_row).Cells(3).Value)) + 1
+                                End If
+
+                                tot_folders = tot_folders + 1
+
+                            Catch ex As Exception
+                                gen_in_other_fld = -1
+                            End Try
+
+
+                        End If
+
+
+                        If gen_in_other_fld = -1 Then
+                            Try
+                                make_directory(generated_files_folder)
+
+                                Dim sw_for_generated As StreamWriter
+
+                                sw_for_generated = File.CreateText(work_folder & "\" & generated_files_folder & "\" _
+                                    & strip_fld_root(fld) & mc_suffix)
+                                sw_for_generated.Write(all_folder_files_gth)
+                                sw_for_generated.Close()
+                                DataGridView3.Rows(grid3_row).Cells(7).Value = True
+
+                                tot_folders = tot_folders + 1
+
+                            Catch ex As Exception
+                                add_to_err_list(err_msg, "error: could not write generated file - " & ex.Message)
+                            End Try
+                        End If
+
+
+                        Application.DoEvents()
+
+                        If err_msg > "" Then
+                            DataGridView3.Rows(grid3_row).Cells(dgv3_col_msg).Value = err_msg
+
+                        Else
+                            ' Runs only after a direct write with no errors.
+                            If put_gen_in_other_folder.Checked = False Then
+                                rename_other_gen_files(fld)
+                            End If
+                        End If
+
+                    End If
+
+            End Select
+
+
+            ' Counts folders, not messages: a folder with several errors adds one.
+            If err_msg > "" Then
+                err_cnt = err_cnt + 1
+            End If
+
+            Application.DoEvents()
+
+        End If
+
+    End Sub
+
+End Class

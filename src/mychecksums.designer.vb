@@ -1,0 +1,54 @@
+Partial Class mychecksums
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents clear_all As System.Windows.Forms.Button
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents lookup_from_files As System.Windows.Forms.Button
+    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents lookup_from_clipboard As System.Windows.Forms.Button
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ExpandSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RestoreSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClearAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClearSelectedItemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GetFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GetFolderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GetAllSubFoldersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowInNotepadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents show_last_id As System.Windows.Forms.Button
+    Friend WithEvents last_id As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Help_File As System.Windows.Forms.Button
+    Friend WithEvents reloadfromfile As System.Windows.Forms.Button
+    Friend WithEvents savetofile As System.Windows.Forms.Button
+    Friend WithEvents cancelsettings As System.Windows.Forms.Button
+    Friend WithEvents savesettings As System.Windows.Forms.Button
+    Friend WithEvents browse_getfilestart As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents getfilestart As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
+    Friend WithEvents clr_sel As System.Windows.Forms.Button
+    Friend WithEvents clr_all As System.Windows.Forms.Button
+    Friend WithEvents gen_all As System.Windows.Forms.Button
+    Friend WithEvents get_fld As System.Windows.Forms.Button
+    Friend WithEvents get_all As System.Windows.Forms.Button
+    Friend WithEvents sel_none As System.Windows.Forms.Button
+    Friend WithEvents sel_all As System.Windows.Forms.Button
+    Friend WithEvents load_by_filename As System.Windows.Forms.CheckBox
+    Friend WithEvents load_sel As System.Windows.Forms.Button
+    Friend WithEvents load_all As System.Windows.Forms.Button
+    Friend WithEvents gen_sel As System.Windows.Forms.Button
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+End Class
