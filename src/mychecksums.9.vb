@@ -371,7 +371,7 @@ Partial Public Class mychecksums
                                             ' A negative difference means the stored date is
                                             ' earlier than the file, so the stored copy is
                                             ' replaced. Equal or later dates keep the stored copy.
-                                            If DateDiff(DateInterval.Second, m_file_mod_date, m_files.Rows(0).Item(4).ToString) < 0 Then
+                                            If DateDiff(DateInterval.Second, m_file_mod_date, m_files.Rows(0).Item(4)) < 0 Then
                                                 InfoTableAdapter1.DeleteIdFilenameQuery(t_file_size, info_tbl(j)) 'record exists but is older than current file so deleting that and re-adding will add the current file
                                                 info_existed = 1
                                                 info_replaced = 1
