@@ -278,6 +278,7 @@ Partial Public Class mychecksums
                         If ptr_file_array = -1 Then
                             ptr_file_array = ptr_file_array + 1
                             file_array(ptr_file_array) = DataGridView1.Rows(xrow).Cells(7).Value
+                            If DataGridView1.Rows(xrow).Cells(2).Value = "m" Then folder_array(0) = -1 Else folder_processed_array(0) = -1
                         Else
                             jpos = 0
                             For kpos = 0 To ptr_file_array

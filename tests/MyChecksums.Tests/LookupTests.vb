@@ -1,0 +1,20 @@
+Public Class LookupTests
+    <Fact>
+    Public Sub J02_ClipboardChecksumIsFoundWithItsFolder()
+        Dim form = StartForm()
+        StoreFolder("show1", "0123456789abcdef0123456789abcdef", "fedcba9876543210fedcba9876543210")
+        Clipboard.SetText("0123456789abcdef0123456789abcdef *track0.flac" & vbCrLf & "11111111111111111111111111111111 *other.flac" & vbCrLf)
+        Using dialogs As New Dialogs()
+            Click(form.lookup_from_clipboard)
+            Assert.Empty(dialogs.Texts)
+        End Using
+        Dim rows = form.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        Dim matched = rows.Single(Function(r) r.Cells(0).Value = "0123456789abcdef0123456789abcdef")
+        Assert.Equal("show1", matched.Cells(7).Value)
+        Assert.Contains(rows, Function(r) r.Cells(3).Value = "fedcba9876543210fedcba9876543210" AndAlso r.Cells(0).Value = "")
+        Assert.Equal("2", form.DataGridView2.Rows(0).Cells(1).Value)
+        Assert.Equal("1", form.DataGridView2.Rows(0).Cells(2).Value)
+        Assert.Equal("1", form.DataGridView2.Rows(0).Cells(3).Value)
+        CloseForms()
+    End Sub
+End Class
