@@ -11,7 +11,7 @@ Partial Public Class mychecksums
     ''' backslash comes back unchanged, and a trailing backslash gives "".
     ''' </summary>
     Public Function strip_fld_root(ByVal fld As String) As String
-        Dim pos As Long = InStrRev(fld, "\")
+        Dim pos As Long = InStrRev(fld, IO.Path.DirectorySeparatorChar)
         If pos > 0 Then
             Return Mid(fld, pos + 1, Len(fld) - pos)
         End If
@@ -233,8 +233,8 @@ Partial Public Class mychecksums
             Else
                 If DataGridView3.Rows(e.RowIndex).Cells(1).Value <> strip_fld_root(DataGridView3.Rows(e.RowIndex).Cells(dgv3_col_fn).Value) Then ' "new_dir_name one that exists orig name
                     Try
-                        Dim pos As Long = InStrRev(DataGridView3.Rows(e.RowIndex).Cells(dgv3_col_fn).Value, "\")
-                        ' base_path keeps its trailing backslash, e.g. "C:\rec\" for
+                        Dim pos As Long = InStrRev(DataGridView3.Rows(e.RowIndex).Cells(dgv3_col_fn).Value, IO.Path.DirectorySeparatorChar)
+                        ' base_path keeps its trailing separator, e.g. "C:\rec\" for
                         ' "C:\rec\show1".
                         Dim base_path As String = Mid(DataGridView3.Rows(e.RowIndex).Cells(dgv3_col_fn).Value, 1, pos)
                         If load_by_filename.Checked = True Then
@@ -443,6 +443,7 @@ Partial Public Class mychecksums
                 ' Column 0 is the row's selection checkbox.
                 If DataGridView3.Rows(rw).Cells(0).Value = True Then
                     If load_by_filename.Checked = True Then
+                        load_db_add_by_file(DataGridView3.Rows(rw).Cells(dgv3_col_fn).Value, fld_cnt, err_cnt, rw)
                     Else
                         load_grid_add_folder(DataGridView3.Rows(rw).Cells(dgv3_col_fn).Value, fld_cnt, err_cnt, "load_db", rw)
                     End If

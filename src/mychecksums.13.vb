@@ -403,7 +403,7 @@ Partial Public Class mychecksums
                 DataGridView3.Rows.Item(grid3_row).Cells(dgv3_col_msg).Value = "error in database renaming folder to current folder name: " & ex.Message
             End Try
         End If
-        DataGridView3.Rows.Item(grid3_row).Cells(0).Value = CheckState.Checked
+        DataGridView3.Rows.Item(grid3_row).Cells(0).Value = True
     End Sub
     Private Sub set_show_advanced_options()
         If show_advanced_options_on_tabs.Checked Then
@@ -418,7 +418,7 @@ Partial Public Class mychecksums
         Dim ii As Long = 0, tmp As String = ""
         Try
             For Each foundFile As String In My.Computer.FileSystem.GetFiles(fld)
-                If foundFile <> fld + "\" + strip_fld_root(fld) + mc_suffix Then
+                If foundFile <> fld + IO.Path.DirectorySeparatorChar + strip_fld_root(fld) + mc_suffix Then
                     If is_mcs_gen_file(foundFile) Then
                         ii = 1
                         Do
@@ -473,9 +473,9 @@ Partial Public Class mychecksums
             ' also throw for a drive that is not ready.
             d = My.Computer.FileSystem.GetDriveInfo(fld)
             f = d.VolumeLabel
-            fs = InStr(1, fld, "\", CompareMethod.Binary)
+            fs = InStr(1, fld, IO.Path.DirectorySeparatorChar, CompareMethod.Binary)
             If fs > 0 And fs < Len(fld) Then
-                ls = InStrRev(fld, "\")
+                ls = InStrRev(fld, IO.Path.DirectorySeparatorChar)
                 If ls > fs Then
                     subfolder = Mid(fld, fs, ls - fs)
                 End If
@@ -510,9 +510,9 @@ Partial Public Class mychecksums
         ' characters, such as D:.
         If f = "" Then
             f = Mid(fld, 1, 2)
-            fs = InStr(1, fld, "\", CompareMethod.Binary)
+            fs = InStr(1, fld, IO.Path.DirectorySeparatorChar, CompareMethod.Binary)
             If fs > 0 And fs < Len(fld) Then
-                ls = InStrRev(fld, "\")
+                ls = InStrRev(fld, IO.Path.DirectorySeparatorChar)
                 If ls > fs Then
                     subfolder = Mid(fld, fs, ls - fs)
                 End If

@@ -430,9 +430,9 @@ Partial Public Class mychecksums
         Dim ipos As Long
         Dim fle_suffix As String
         ' With no group given, the group is the file's folder, meaning everything before the last
-        ' backslash.
+        ' path separator.
         If group = "" Then
-            ipos = InStrRev(thefile, "\")
+            ipos = InStrRev(thefile, IO.Path.DirectorySeparatorChar)
             group = Mid(thefile, 1, ipos - 1)
         End If
 
@@ -444,7 +444,7 @@ Partial Public Class mychecksums
         Select Case fle_suffix
             Case "md5", "st5", "ffp", "nfo", "txt"
                 ' For group "C:\a" and file "C:\a\b.md5" this adds "C:\a" & "\\" & "\b.md5". The
-                ' marker shows where the group ends.
+                ' marker, "\\" and the separator, shows where the group ends.
                 ListBox2.Items.Add(Mid(thefile, 1, Len(group)) & "\\" & Mid(thefile, Len(group) + 1, Len(thefile) - Len(group)))
                 cnt = cnt + 1
             Case Else
@@ -454,7 +454,10 @@ Partial Public Class mychecksums
     End Sub
 
     Public Sub sort_listbox(ByRef lbox As System.Windows.Forms.ListBox)
-
+        Dim items() As String = lbox.Items.Cast(Of Object)().Select(Function(item) item.ToString()).ToArray()
+        Array.Sort(items, StringComparer.Ordinal)
+        lbox.Items.Clear()
+        lbox.Items.AddRange(items)
     End Sub
     Public Sub remove_listbox_duplicates()
         Dim xrow As Long

@@ -102,13 +102,13 @@ Partial Public Class mychecksums
                 last_db = "lb"
                 'open each listbox filename
                 For cur_row = 0 To ListBox2.Items.Count - 1
-                    ' Items carry "\\\" between the group folder and the rest, while the real path
-                    ' uses one "\". Example: "C:\sums\\\a.md5" is read as "C:\sums\a.md5" in group
-                    ' "C:\sums".
-                    fullfilename = Replace(ListBox2.Items(cur_row).ToString, "\\\", "\") 'fix file pathway in case it includes \\\ characters
+                    ' Items carry "\\" and a separator between the group folder and the rest, while the
+                    ' real path uses one separator. Example: "C:\sums\\\a.md5" is read as "C:\sums\a.md5"
+                    ' in group "C:\sums".
+                    fullfilename = Replace(ListBox2.Items(cur_row).ToString, "\\" & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar) 'fix file pathway in case it includes \\\ characters
                     reverse_lookup_group = get_group(ListBox2.Items(cur_row).ToString)
                     ' A group closes whenever an item's group differs from the previous item's, so
-                    ' its reverse lookup runs before the next file is read. Items with no "\\\"
+                    ' its reverse lookup runs before the next file is read. Items with no marker
                     ' have group "", which never opens a "start of" row on the first pass.
                     If reverse_lookup_group <> reverse_lookup_last_group Then 'this opens new group and gives ability to find out added rows 
                         'first we look up rows for checksums orginally not in the checksums table (from the last checksum file read)
@@ -399,14 +399,14 @@ Partial Public Class mychecksums
 
 
     ''' <summary>
-    ''' Returns the text before the first "\\\", or "" when there is none. Example:
+    ''' Returns the text before the first marker ("\\" and a separator), or "" when there is none. Example:
     ''' "D:\lists\\\x\a.md5" gives "D:\lists".
     ''' </summary>
     Public Function get_group(ByVal s As String) As String
         Dim triple_slash As Long
         triple_slash = 0
 
-        triple_slash = InStr(1, s, "\\\")
+        triple_slash = InStr(1, s, "\\" & IO.Path.DirectorySeparatorChar)
         If triple_slash > 0 Then
             Return Mid(s, 1, triple_slash - 1)
         Else

@@ -34,7 +34,7 @@ Partial Public Class mychecksums
             ' Goes through the selections from last to first. The first missing file stops the
             ' whole run, but notepad windows already started stay open.
             For i = ListBox2.SelectedItems.Count - 1 To 0 Step -1
-                fn = Replace(ListBox2.SelectedItems(i).ToString, "\\\", "\")
+                fn = Replace(ListBox2.SelectedItems(i).ToString, "\\" & IO.Path.DirectorySeparatorChar, IO.Path.DirectorySeparatorChar)
                 If My.Computer.FileSystem.FileExists(fn) = False Then
                     MsgBox("could not find file: " & fn)
                     Exit Sub

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Starts the program's own window, the My.Forms default instance, as the program does, on fresh
-''' databases made from the shipped schema in the folder the program looks in (its start-up path),
+''' databases made from the shipped schema in the folder the program looks in (its start-up path,
+''' where its checksum tools are put too),
 ''' with settings kept in a temporary folder instead of the user's.
 ''' </summary>
 Friend Module TestApp
@@ -25,6 +26,9 @@ Friend Module TestApp
                 p.StandardInput.Close()
                 p.WaitForExit()
             End Using
+        Next
+        For Each tool As String In {"md5deep.exe", "metaflac.exe", "shntool.exe"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, tool), Path.Combine(Application.StartupPath, tool), True)
         Next
         Dim form As Global.MyChecksums.mychecksums = Global.MyChecksums.My.MyProject.Forms.mychecksums
         Using dialogs As New Dialogs()
@@ -73,7 +77,7 @@ Friend Module TestApp
     End Function
 End Module
 
-''' <summary>Answers the message boxes a run shows, clicking the named button, and keeps their texts.</summary>
+''' <summary>Answers the message boxes and dialogs a run shows, clicking the named button, and keeps their texts.</summary>
 Friend Class Dialogs
     Implements IDisposable
 
@@ -88,15 +92,20 @@ Friend Class Dialogs
 
     Private Sub Watch_Tick(sender As Object, e As EventArgs) Handles Watch.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                Texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                Dim buttons = f.Controls.OfType(Of Button)().ToList()
+            If f.Visible AndAlso f.GetType().Assembly Is GetType(Form).Assembly Then
+                Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Texts.Add(If(message Is Nothing, f.Text, CStr(message.GetValue(f))))
+                Dim buttons = AllControls(f).OfType(Of Button)().ToList()
                 Dim chosen = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Answer)
                 If chosen Is Nothing Then chosen = buttons.First()
                 chosen.PerformClick()
             End If
         Next
     End Sub
+
+    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Watch.Dispose()

@@ -1,0 +1,212 @@
+Public Class FolderTests
+    Private Const Fn As Integer = 15
+
+    Private Shared Function GridRows(grid As DataGridView) As List(Of DataGridViewRow)
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+    End Function
+
+    ''' <summary>Get Fld on one folder: the folder dialog opens on the start folder and is answered OK.</summary>
+    Private Shared Sub GetFld(form As Global.MyChecksums.mychecksums, folder As String)
+        form.getfilestart.Text = folder
+        Using dialogs As New Dialogs()
+            Click(form.get_fld)
+        End Using
+    End Sub
+
+    ''' <summary>Clicks a button whose run asks to confirm; returns the messages shown.</summary>
+    Private Shared Function Confirmed(button As Button) As List(Of String)
+        Using dialogs As New Dialogs()
+            Click(button)
+            Return dialogs.Texts
+        End Using
+    End Function
+
+    ''' <summary>A show on the grid, its sums generated and loaded to the database.</summary>
+    Private Shared Function LoadedShow(form As Global.MyChecksums.mychecksums, name As String) As String
+        Dim show As String = MakeShow(NewFolder("music"), name)
+        GetFld(form, show)
+        Confirmed(form.gen_sel)
+        Confirmed(form.load_sel)
+        Return show
+    End Function
+
+    <Fact>
+    Public Sub J07_GetFldAddsTheFolderWithItsCounts()
+        Dim form = StartForm()
+        Dim show As String = MakeShow(NewFolder("music"), "show1")
+        GetFld(form, show)
+        Dim row = GridRows(form.DataGridView3).Single()
+        Assert.Equal({"show1", "1", "1", "1", show}, {row.Cells(1).Value, row.Cells(3).Value, row.Cells(5).Value, row.Cells(6).Value, row.Cells(Fn).Value})
+        Assert.Equal("", row.Cells(8).Value)
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J08_DroppedFoldersBecomeRows()
+        Dim form = StartForm()
+        Dim music As String = NewFolder("music")
+        Dim drop As New DataObject(DataFormats.FileDrop, {MakeShow(music, "show2"), MakeShow(music, "show1")})
+        Using dialogs As New Dialogs()
+            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.DataGridView3, {New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+            Dim waited As Stopwatch = Stopwatch.StartNew()
+            Do Until GridRows(form.DataGridView3).Count = 2 AndAlso form.Cursor = Cursors.Default OrElse waited.Elapsed.TotalSeconds > 20
+                Application.DoEvents()
+            Loop
+            Assert.Contains(dialogs.Texts, Function(t) t.StartsWith("folders added: 2"))
+        End Using
+        Assert.Equal({"show1", "show2"}, GridRows(form.DataGridView3).Select(Function(r) CStr(r.Cells(1).Value)))
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J09_GenSelWritesTheGeneratedFileAndKeepsTheOldOne()
+        Dim form = StartForm()
+        Dim show As String = MakeShow(NewFolder("music"), "show1")
+        GetFld(form, show)
+        Confirmed(form.gen_sel)
+        Dim generated As String = File.ReadAllText(Path.Combine(show, "show1_mychecksums.txt"))
+        Assert.StartsWith(";generated at: ", generated)
+        Assert.Contains(Md5Of(Path.Combine(show, "t1.flac")) & "  t1.flac" & vbCrLf, generated)
+        Assert.Contains("  [shntool]  t2.wav" & vbCrLf, generated)
+        Assert.Contains("t1.flac:" & File.ReadAllText(Path.Combine(show, "show1.ffp")).Substring(8), generated)
+        Dim renamed As String = Path.Combine(Path.GetDirectoryName(show), "show1 live")
+        Directory.Move(show, renamed)
+        form.DataGridView3.Rows.Clear()
+        GetFld(form, renamed)
+        Confirmed(form.gen_sel)
+        Assert.Equal(generated, File.ReadAllText(Path.Combine(renamed, "show1_mychecksums.txt_oldver001.txt")))
+        Assert.Contains(";for folder: show1 live" & vbCrLf, File.ReadAllText(Path.Combine(renamed, "show1 live_mychecksums.txt")))
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J10_LoadSelStoresChecksumsAndInfoFilesOnce()
+        Dim form = StartForm()
+        LoadedShow(form, "show1")
+        Click(form.show_last_id)
+        Dim counts As String = form.last_id.Text
+        Assert.Contains("Folders: 1", counts)
+        Assert.Contains("Captured info files: 2", counts)
+        Assert.Contains("Captured md5 checksums: 1", counts)
+        Assert.Equal(3, New checksums_for_folderTableAdapter().GetData("show1").Rows.Count)
+        Assert.Equal(2, New InfoTableAdapter().GetDataByid(New foldersTableAdapter().GetDataForFolderName("show1").Rows(0).Item("id")).Rows.Count)
+        Confirmed(form.load_sel)
+        Click(form.show_last_id)
+        Assert.Equal(counts, form.last_id.Text)
+        Assert.Equal(3, New checksums_for_folderTableAdapter().GetData("show1").Rows.Count)
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J12_LoadForFolderRenameRenamesTheDatabaseEntry()
+        Dim form = StartForm()
+        Dim show As String = LoadedShow(form, "show1")
+        Dim renamed As String = Path.Combine(Path.GetDirectoryName(show), "show1 live")
+        Directory.Move(show, renamed)
+        Using dialogs As New Dialogs()
+            form.load_for_folder_rename.Checked = True
+        End Using
+        GetFld(form, renamed)
+        Confirmed(form.load_sel)
+        Assert.Equal(0, New foldersTableAdapter().GetDataForFolderName("show1").Rows.Count)
+        Assert.Equal(1, New foldersTableAdapter().GetDataForFolderName("show1 live").Rows.Count)
+        Assert.True(File.Exists(Path.Combine(renamed, "show1 live_mychecksums.txt")))
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J13_UpdateSelVolStoresTheOverrideVolume()
+        Dim form = StartForm()
+        LoadedShow(form, "show1")
+        form.ovr_vol.Text = "BACKUP1"
+        form.ovr_subfld.Text = "shows"
+        Confirmed(form.Update_sel_loc)
+        Dim folder = New foldersTableAdapter().GetDataForFolderName("show1").Rows(0)
+        Assert.Equal({"BACKUP1", "\shows"}, {folder.Item("volume"), folder.Item("subfolder")})
+        Assert.Equal("BACKUP1", GridRows(form.DataGridView3)(0).Cells(13).Value)
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J15_EditingTheNameRenamesTheFolder()
+        Dim form = StartForm()
+        Dim show As String = MakeShow(NewFolder("music"), "show1")
+        GetFld(form, show)
+        Using dialogs As New Dialogs()
+            GridRows(form.DataGridView3)(0).Cells(1).Value = "show2"
+            Assert.Empty(dialogs.Texts)
+        End Using
+        Dim renamed As String = Path.Combine(Path.GetDirectoryName(show), "show2")
+        Assert.True(Directory.Exists(renamed))
+        Assert.False(Directory.Exists(show))
+        Assert.Equal(renamed, GridRows(form.DataGridView3)(0).Cells(Fn).Value)
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J16_InfoColumnOpensTheInfoFilesOnDisk()
+        Dim form = StartForm()
+        GetFld(form, MakeShow(NewFolder("music"), "show1"))
+        Using dialogs As New Dialogs()
+            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.DataGridView3, {New DataGridViewCellEventArgs(3, 0)})
+            Application.DoEvents()
+        End Using
+        Dim viewer = Global.MyChecksums.My.MyProject.Forms.view_info_file
+        Assert.True(viewer.Visible)
+        Assert.Contains(GridRows(viewer.DataGridView1), Function(r) CStr(r.Cells(2).Value).EndsWith("info.txt"))
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J04_LookupListboxKeepsTheGroupAndReportsMissingEntries()
+        Dim form = StartForm()
+        Dim show As String = LoadedShow(form, "show1")
+        Dim lists As String = NewFolder("lists")
+        File.Copy(Path.Combine(show, "show1.ffp"), Path.Combine(lists, "show1.ffp"))
+        form.getfilestart.Text = lists
+        Using dialogs As New Dialogs()
+            form.GetFolderToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal({lists & "\\" & Path.DirectorySeparatorChar & "show1.ffp"}, form.ListBox2.Items.Cast(Of String)())
+        Using dialogs As New Dialogs()
+            Click(form.lookup_from_files)
+        End Using
+        Dim rows = GridRows(form.DataGridView1)
+        Assert.Equal({"start of", lists}, {rows.First().Cells(0).Value, rows.First().Cells(1).Value})
+        Assert.Equal("show1", rows.Single(Function(r) CStr(r.Cells(4).Value) = "t1.flac").Cells(7).Value)
+        Assert.Contains(rows, Function(r) CStr(r.Cells(0).Value) = "" AndAlso CStr(r.Cells(4).Value) = "t2.wav")
+        Assert.Equal("end of", rows.Last().Cells(0).Value)
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J05_NotepadReceivesTheSelectedFile()
+        Dim form = StartForm()
+        Dim bin As String = NewFolder("bin")
+        Dim received As String = Path.Combine(bin, "received")
+        File.WriteAllText(Path.Combine(bin, "notepad"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & received & """" & vbLf)
+        Run("chmod", "+x notepad", bin)
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
+        Try
+            Dim lists As String = NewFolder("lists")
+            File.WriteAllText(Path.Combine(lists, "a.md5"), "")
+            form.getfilestart.Text = lists
+            Using dialogs As New Dialogs()
+                form.GetFolderToolStripMenuItem.PerformClick()
+                form.ListBox2.SelectedIndex = 0
+                form.ShowInNotepadToolStripMenuItem.PerformClick()
+                Dim waited As Stopwatch = Stopwatch.StartNew()
+                Do Until File.Exists(received) OrElse waited.Elapsed.TotalSeconds > 10
+                    Application.DoEvents()
+                Loop
+                Assert.Equal({"Browse For Folder"}, dialogs.Texts)
+            End Using
+            Threading.Thread.Sleep(200)
+            Assert.Equal(Path.Combine(lists, "a.md5"), File.ReadAllText(received).Trim())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
+        CloseForms()
+    End Sub
+End Class
