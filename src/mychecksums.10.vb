@@ -214,6 +214,9 @@ Partial Public Class mychecksums
     ''' </summary>
     Private Sub DataGridView3_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellValueChanged
         If e.RowIndex < 0 Then Exit Sub
+        ' Mono raises this event for each value while Rows.Add fills a new row; the row is complete
+        ' once its full path is set.
+        If DataGridView3.Rows(e.RowIndex).Cells(dgv3_col_fn).Value Is Nothing Then Exit Sub
         Dim ftup As String = "folder"
         If load_by_filename.Checked = True Then ftup = "file"
         If e.RowIndex >= 0 And e.ColumnIndex = 1 Then ' "new_dir_name"

@@ -209,4 +209,24 @@ Public Class FolderTests
         End Try
         CloseForms()
     End Sub
+
+    <Fact>
+    Public Sub J11_LoadSelByFilenameStoresOnlyTheTickedFiles()
+        Dim form = StartForm()
+        Dim lists As String = NewFolder("lists")
+        File.WriteAllText(Path.Combine(lists, "showA.md5"), "0123456789abcdef0123456789abcdef *a.flac" & vbCrLf)
+        File.WriteAllText(Path.Combine(lists, "showB.md5"), "fedcba9876543210fedcba9876543210 *b.flac" & vbCrLf)
+        Using dialogs As New Dialogs()
+            form.load_by_filename.Checked = True
+        End Using
+        GetFld(form, lists)
+        Dim rows = GridRows(form.DataGridView3)
+        Assert.Equal({"showA", "showB"}, rows.Select(Function(r) CStr(r.Cells(1).Value)))
+        rows(1).Cells(0).Value = False
+        Confirmed(form.load_sel)
+        Dim stored = New checksums_for_folderTableAdapter().GetData("showA")
+        Assert.Equal("0123456789abcdef0123456789abcdef", stored.Rows.Cast(Of DataRow)().Single().Item("checksum"))
+        Assert.Equal(0, New foldersTableAdapter().GetDataForFolderName("showB").Rows.Count)
+        CloseForms()
+    End Sub
 End Class

@@ -1,0 +1,23 @@
+Public Class ListTests
+    <Fact>
+    Public Sub J03_DroppedFilesAndFoldersAreSortedWithoutRepeats()
+        Dim form = StartForm()
+        Dim showB As String = NewFolder("b")
+        Dim showA As String = NewFolder("a")
+        File.WriteAllText(Path.Combine(showB, "b.md5"), "")
+        File.WriteAllText(Path.Combine(showB, "x.wav"), "")
+        File.WriteAllText(Path.Combine(showA, "a.ffp"), "")
+        Dim drop As New DataObject(DataFormats.FileDrop, {showB, showA, Path.Combine(showB, "b.md5"), Path.Combine(showB, "x.wav")})
+        Using dialogs As New Dialogs()
+            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ListBox2, {New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+            Dim waited As Stopwatch = Stopwatch.StartNew()
+            Do Until dialogs.Texts.Count > 0 OrElse waited.Elapsed.TotalSeconds > 20
+                Application.DoEvents()
+            Loop
+            Assert.Equal({"file extension must be md5, st5, ffp, nfo, txt - discarded: " & Path.Combine(showB, "x.wav") & vbCrLf}, dialogs.Texts)
+        End Using
+        Dim marker As String = "\\" & Path.DirectorySeparatorChar
+        Assert.Equal({showA & marker & "a.ffp", showB & marker & "b.md5"}, form.ListBox2.Items.Cast(Of String)())
+        CloseForms()
+    End Sub
+End Class
