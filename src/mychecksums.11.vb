@@ -306,6 +306,9 @@ Partial Public Class mychecksums
                     ' With no rows left, -1 makes the delete handler ask for a row again.
                     If DataGridView4.Rows.Count = 0 Then
                         last_view_db_row = -1
+                    Else
+                        ' Mono enters the next row by its index before the removal.
+                        last_view_db_row = DataGridView4.CurrentCell.RowIndex
                     End If
                 Catch ex As Exception
                     MsgBox("error deleting folder: " + DataGridView4.Rows(last_view_db_row).Cells(0).Value + vbCrLf + ex.Message)
@@ -321,6 +324,9 @@ Partial Public Class mychecksums
         If e.RowIndex < 0 Then
             Exit Sub
         End If
+        ' Mono raises this event for each value while Rows.Add fills a new row; the row is complete
+        ' once its original name is set.
+        If DataGridView4.Rows(e.RowIndex).Cells(dgv4_col_orig_fld).Value Is Nothing Then Exit Sub
         If e.ColumnIndex = 0 Then
             'new value must have a length - minimum one char
             If Len(DataGridView4.Rows(e.RowIndex).Cells(0).Value) = 0 Then

@@ -273,6 +273,9 @@ Public Class view_info_db
 
     Private Sub DataGridView1_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
         If Me.Visible = False Then Exit Sub
+        ' Mono raises this event for each value while Rows.Add fills a new row; the row is complete
+        ' once its last value is set.
+        If DataGridView1.Rows(e.RowIndex).Cells(1).Value Is Nothing Then Exit Sub
         If e.ColumnIndex = 0 Then
             ' save_row must still point at the same folder in the main grid. Otherwise the change
             ' is refused, because the rows may have shifted.
@@ -323,6 +326,8 @@ Public Class view_info_db
                         last_view_Info_db_row = -1
                         RichTextBox1.Rtf = ""
                     Else
+                        ' Mono enters the next row by its index before the removal.
+                        last_view_Info_db_row = DataGridView1.CurrentCell.RowIndex
                         display_info_db(DataGridView1.Rows(last_view_Info_db_row).Cells(0).Value)
                     End If
                 Catch ex As Exception

@@ -185,6 +185,9 @@ Public Class view_info_file
 
     Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
         If Not Visible Then Exit Sub
+        ' Mono raises this event for each value while Rows.Add fills a new row; the row is complete
+        ' once its last value is set.
+        If DataGridView1.Rows(e.RowIndex).Cells(3).Value Is Nothing Then Exit Sub
 
         If e.ColumnIndex = 0 Then
             ' The folder grid may have been reloaded since this window opened, so the row must
