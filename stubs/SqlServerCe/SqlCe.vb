@@ -423,13 +423,13 @@ Namespace System.Data.SqlServerCe
             Using source As SqliteConnection = OpenFile(target), copy As New SqliteConnection("Data Source=" & rebuilt & ";Version=3")
                 copy.Open()
                 Dim tables As New List(Of String)
-                Using command As New SqliteCommand("SELECT name, sql FROM sqlite_master WHERE sql IS NOT NULL AND name NOT LIKE 'sqlite_%' ORDER BY type DESC", source)
+                Using command As New SqliteCommand("SELECT name, sql, type FROM sqlite_master WHERE sql IS NOT NULL AND name NOT LIKE 'sqlite_%' ORDER BY type DESC", source)
                     Using reader As SqliteDataReader = command.ExecuteReader()
                         Do While reader.Read()
                             Using create As New SqliteCommand(reader.GetString(1), copy)
                                 create.ExecuteNonQuery()
                             End Using
-                            tables.Add(reader.GetString(0))
+                            If reader.GetString(2) = "table" Then tables.Add(reader.GetString(0))
                         Loop
                     End Using
                 End Using
@@ -445,7 +445,8 @@ Namespace System.Data.SqlServerCe
         Private Shared Sub CopyRows(source As SqliteConnection, copy As SqliteConnection, table As String)
             Dim rowids As New List(Of Long)
             Try
-                Using command As New SqliteCommand("SELECT rowid FROM [" & table & "]", source)
+                ' The table itself is read, not an index that may be the damaged part.
+                Using command As New SqliteCommand("SELECT rowid FROM [" & table & "] NOT INDEXED", source)
                     Using reader As SqliteDataReader = command.ExecuteReader()
                         Do While reader.Read()
                             rowids.Add(reader.GetInt64(0))
@@ -453,7 +454,7 @@ Namespace System.Data.SqlServerCe
                     End Using
                 End Using
             Catch ex As SqliteException
-                ' An index or a damaged table lists no rows; what was read so far is copied.
+                ' A damaged table lists no further rows; what was read so far is copied.
             End Try
             For Each rowid As Long In rowids
                 Try

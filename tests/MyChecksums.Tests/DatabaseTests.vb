@@ -141,4 +141,57 @@ Public Class DatabaseTests
         Assert.Equal(1, folders.GetDataByVolume("vol2").Rows.Count)
         CloseForms()
     End Sub
+
+    <Fact>
+    Public Sub J23_RepairVerifiesASoundDatabaseAndRebuildsADamagedOne()
+        Dim form = StartForm()
+        For Each name As String In {"f1", "f2", "f3"}
+            StoreFolder(name, "0123456789abcdef0123456789abcde" & name.Substring(1))
+        Next
+        Using dialogs As New Dialogs()
+            Click(form.repair_info)
+            Assert.Equal({"Confirm Repair Mychecksums Info db", "Mychecksums Info db verifies ok so no need for repair"}, dialogs.Texts)
+        End Using
+        ' Damage the page of the unique index on foldername; the rows themselves stay readable.
+        Dim db As String = Path.Combine(Application.StartupPath, "mychecksums.sdf")
+        Dim page As Integer = CInt(Run("sqlite3", """" & db & """ ""SELECT rootpage FROM sqlite_master WHERE name LIKE 'sqlite_autoindex_folders%'""", Scratch).Trim())
+        Using file As FileStream = IO.File.OpenWrite(db)
+            file.Position = (page - 1) * 4096
+            file.Write({&HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF, &HFF}, 0, 8)
+        End Using
+        Using dialogs As New Dialogs()
+            Click(form.repair)
+            Assert.Equal({"Confirm Repair Mychecksums db", "Mychecksums db fails verify - ok to continue with repair"}, dialogs.Texts)
+        End Using
+        Using dialogs As New Dialogs()
+            Click(form.repair)
+            Assert.Equal("Mychecksums db verifies ok so no need for repair", dialogs.Texts.Last())
+        End Using
+        Assert.Equal(1, New foldersTableAdapter().GetDataForFolderName("f2").Rows.Count)
+        Assert.Equal(3, New foldersTableAdapter().cntfoldersQuery())
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J26_TestUtfReadsEachStoredInfoFilesMark()
+        Dim form = StartForm()
+        Dim id As Integer = StoreFolder("show1", "0123456789abcdef0123456789abcdef")
+        Dim info As New InfoTableAdapter()
+        info.InsertQuery(id, "a.txt", 1, Text.Encoding.ASCII.GetBytes("plain notes"), Date.Now)
+        info.InsertQuery(id, "c.txt", 1, Text.Encoding.Unicode.GetPreamble().Concat(Text.Encoding.Unicode.GetBytes("wide notes")).ToArray(), Date.Now)
+        Dim printed As New StringWriter()
+        Dim listener As New TextWriterTraceListener(printed)
+        Trace.Listeners.Add(listener)
+        Try
+            Using dialogs As New Dialogs()
+                form.test_utf.Visible = True
+                Click(form.test_utf)
+                Assert.Empty(dialogs.Texts)
+            End Using
+        Finally
+            Trace.Listeners.Remove(listener)
+        End Try
+        Assert.Equal("utf16le: c.txt - show1", printed.ToString().Trim())
+        CloseForms()
+    End Sub
 End Class

@@ -229,4 +229,63 @@ Public Class FolderTests
         Assert.Equal(0, New foldersTableAdapter().GetDataForFolderName("showB").Rows.Count)
         CloseForms()
     End Sub
+
+    <Fact>
+    Public Sub J14_SelectionHelpers()
+        Dim form = StartForm()
+        LoadedShow(form, "show1")
+        GetFld(form, MakeShow(NewFolder("music"), "show2"))
+        Dim ticks As Func(Of Boolean()) = Function() GridRows(form.DataGridView3).Select(Function(r) CBool(r.Cells(0).Value)).ToArray()
+        Using dialogs As New Dialogs()
+            Click(form.sel_none)
+            Assert.Equal({False, False}, ticks())
+            Click(form.sel_all)
+            Assert.Equal({True, True}, ticks())
+            form.SetSelectToOnlyFoldersMissingAGeneratedFileToolStripMenuItem.PerformClick()
+            Assert.Equal({False, True}, ticks())
+            form.ToggleSelectValueToolStripMenuItem.PerformClick()
+            Assert.Equal({True, False}, ticks())
+            form.SetSelectToOnlyFoldersWhereTheFolderNameIsNotInTheDatabaseToolStripMenuItem.PerformClick()
+            Assert.Equal({False, True}, ticks())
+            form.SetSelectToOnlyFoldersWithAGeneratedFileNotMatchingTheFolderNameToolStripMenuItem.PerformClick()
+            Assert.Equal({False, False}, ticks())
+            form.SetSelectToOnlyFoldersWithNoMessageToolStripMenuItem.PerformClick()
+            Assert.Equal({True, True}, ticks())
+            form.DataGridView3.CurrentCell = GridRows(form.DataGridView3)(0).Cells(1)
+            form.SetSelectToOnlyFoldersWithVolumeOfCurrentRowToolStripMenuItem.PerformClick()
+            Assert.Equal({True, False}, ticks())
+            Click(form.clr_sel)
+            Assert.Equal({"show2"}, GridRows(form.DataGridView3).Select(Function(r) CStr(r.Cells(1).Value)))
+            Click(form.clr_all)
+            Assert.Empty(GridRows(form.DataGridView3))
+            Assert.Empty(dialogs.Texts)
+        End Using
+        CloseForms()
+    End Sub
+
+    <Fact>
+    Public Sub J25_ExtensionsFromGeneratedFilesAreScannedTransferredAndLoaded()
+        Dim form = StartForm()
+        Dim show As String = MakeShow(NewFolder("music"), "show1")
+        File.WriteAllText(Path.Combine(show, "cover.jpg"), "not a picture")
+        GetFld(form, show)
+        Confirmed(form.gen_sel)
+        Confirmed(form.load_sel)
+        Using dialogs As New Dialogs()
+            form.show_advanced_options_on_tabs.CheckState = CheckState.Checked
+            Click(form.ext_scan)
+            Dim found = GridRows(form.DataGridView5).Single()
+            Assert.Equal({"jpg", "1"}, {found.Cells(1).Value, found.Cells(2).Value})
+            found.Cells(0).Value = True
+            Click(form.ext_transfer)
+            Assert.Equal({"jpg"}, GridRows(form.DataGridView6).Select(Function(r) CStr(r.Cells(0).Value)))
+            Click(form.save_settings_2)
+            Assert.Contains("jpg", Global.MyChecksums.My.MySettings.Default.ext_array)
+            Click(form.ext_process)
+        End Using
+        Dim stored = New checksums_for_folderTableAdapter().GetData("show1").Rows.Cast(Of DataRow)()
+        Assert.Equal(Md5Of(Path.Combine(show, "cover.jpg")), stored.Single(Function(r) r.Item("filename") = "cover.jpg").Item("checksum"))
+        Assert.Equal(2, New foldersTableAdapter().GetDataForFolderName("show1").Rows(0).Item("md5tot"))
+        CloseForms()
+    End Sub
 End Class

@@ -1,15 +1,31 @@
 Public Class SettingsTests
     <Fact>
-    Public Sub J21_SavedSettingsComeBackOnANewStart()
+    Public Sub J21_SaveCancelFileAndDateFormat()
         Dim form = StartForm()
         form.getfilestart.Text = "/music/start"
         form.view_db_max_setting.Text = "250"
+        form.date_fmt_combo.SelectedIndex = 1
         Click(form.savesettings)
         Assert.NotEmpty(Directory.GetFiles(Path.Combine(Scratch, "settings"), "user.config", SearchOption.AllDirectories))
         Global.MyChecksums.My.MySettings.Default.Reload()
         form = StartForm()
+        Assert.Equal({"/music/start", "250", "yyyy-MM-dd"}, {form.getfilestart.Text, form.view_db_max_setting.Text, form.date_fmt_combo.Text})
+        form.getfilestart.Text = "/elsewhere"
+        Click(form.cancelsettings)
         Assert.Equal("/music/start", form.getfilestart.Text)
-        Assert.Equal("250", form.view_db_max_setting.Text)
+        Click(form.savetofile)
+        Assert.Contains("getfilestart=/music/start" & Environment.NewLine, File.ReadAllText(Path.Combine(Application.StartupPath, "settings", "mychecksums.ini")))
+        form.getfilestart.Text = "/elsewhere"
+        Click(form.savesettings)
+        Using dialogs As New Dialogs()
+            Click(form.reloadfromfile)
+            Assert.Empty(dialogs.Texts)
+        End Using
+        Assert.Equal("/music/start", form.getfilestart.Text)
+        StoreFolder("show1", "0123456789abcdef0123456789abcdef")
+        form.view_db_from.Text = ""
+        Click(form.view_db)
+        Assert.Equal(Format(Date.Now, "yyyy-MM-dd"), form.DataGridView4.Rows(0).Cells(1).Value)
         CloseForms()
     End Sub
 
