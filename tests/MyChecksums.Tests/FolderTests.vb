@@ -118,7 +118,9 @@ Public Class FolderTests
     Public Sub J13_UpdateSelVolStoresTheOverrideVolume()
         Dim form = StartForm()
         LoadedShow(form, "show1")
-        form.ovr_vol.Text = "BACKUP1"
+        form.ovr_vol.Text = "BACKUP0"
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ovr_vol, {EventArgs.Empty})
+        Assert.Equal("BACKUP1", form.ovr_vol.Text)
         form.ovr_subfld.Text = "shows"
         Confirmed(form.Update_sel_loc)
         Dim folder = New foldersTableAdapter().GetDataForFolderName("show1").Rows(0)
