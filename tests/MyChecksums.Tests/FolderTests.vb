@@ -42,7 +42,7 @@ Public Class FolderTests
     End Sub
 
     <Fact>
-    Public Sub J08_DroppedFoldersBecomeRows()
+    Public Sub J08_DroppedFoldersAndGetAllBecomeRows()
         Dim form = StartForm()
         Dim music As String = NewFolder("music")
         Dim drop As New DataObject(DataFormats.FileDrop, {MakeShow(music, "show2"), MakeShow(music, "show1")})
@@ -55,6 +55,11 @@ Public Class FolderTests
             Assert.Contains(dialogs.Texts, Function(t) t.StartsWith("folders added: 2"))
         End Using
         Assert.Equal({"show1", "show2"}, GridRows(form.DataGridView3).Select(Function(r) CStr(r.Cells(1).Value)))
+        form.DataGridView3.Rows.Clear()
+        MakeShow(music, "show3")
+        form.getfilestart.Text = music
+        Confirmed(form.get_all)
+        Assert.Equal({"show1", "show2", "show3"}, GridRows(form.DataGridView3).Select(Function(r) CStr(r.Cells(1).Value)))
         CloseForms()
     End Sub
 
@@ -155,7 +160,10 @@ Public Class FolderTests
         End Using
         Dim viewer = Global.MyChecksums.My.MyProject.Forms.view_info_file
         Assert.True(viewer.Visible)
-        Assert.Contains(GridRows(viewer.DataGridView1), Function(r) CStr(r.Cells(2).Value).EndsWith("info.txt"))
+        Dim info = GridRows(viewer.DataGridView1).Single(Function(r) CStr(r.Cells(2).Value).EndsWith("info.txt"))
+        Assert.Contains("notes of show1", viewer.RichTextBox1.Text)
+        info.Cells(0).Value = True
+        Assert.Equal(";" & CStr(info.Cells(2).Value) & ";", GridRows(form.DataGridView3)(0).Cells(16).Value)
         CloseForms()
     End Sub
 

@@ -18,6 +18,16 @@ Public Class ListTests
         End Using
         Dim marker As String = "\\" & Path.DirectorySeparatorChar
         Assert.Equal({showA & marker & "a.ffp", showB & marker & "b.md5"}, form.ListBox2.Items.Cast(Of String)())
+        Dim restored As Drawing.Rectangle = form.ListBox2.Bounds
+        form.ExpandSizeToolStripMenuItem.PerformClick()
+        Assert.Equal({0, 0, form.TabPage1.Width}, {form.ListBox2.Left, form.ListBox2.Top, form.ListBox2.Width})
+        form.RestoreSizeToolStripMenuItem.PerformClick()
+        Assert.Equal(restored, form.ListBox2.Bounds)
+        form.ListBox2.SelectedIndex = 0
+        form.ClearSelectedItemsToolStripMenuItem.PerformClick()
+        Assert.Equal({showB & marker & "b.md5"}, form.ListBox2.Items.Cast(Of String)())
+        form.ClearAllToolStripMenuItem.PerformClick()
+        Assert.Empty(form.ListBox2.Items)
         CloseForms()
     End Sub
 End Class

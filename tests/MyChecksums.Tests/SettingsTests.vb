@@ -5,7 +5,9 @@ Public Class SettingsTests
         form.getfilestart.Text = "/music/start"
         form.view_db_max_setting.Text = "250"
         form.date_fmt_combo.SelectedIndex = 1
+        form.save_pos_siz.Checked = True
         Click(form.savesettings)
+        Assert.Equal({form.Width, form.Left}, {Global.MyChecksums.My.MySettings.Default.mcs_width, Global.MyChecksums.My.MySettings.Default.mcs_left})
         Assert.NotEmpty(Directory.GetFiles(Path.Combine(Scratch, "settings"), "user.config", SearchOption.AllDirectories))
         Global.MyChecksums.My.MySettings.Default.Reload()
         form = StartForm()
