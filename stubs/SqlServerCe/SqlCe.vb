@@ -57,13 +57,18 @@ Namespace System.Data.SqlServerCe
         End Function
 
         Public Overrides Sub Open()
-            Dim path As String = FilePath(_connectionString)
+            Inner = OpenFile(FilePath(_connectionString))
+        End Sub
+
+        ''' <summary>Opens an existing database file; a missing one is an error, never created.</summary>
+        Friend Shared Function OpenFile(path As String) As SqliteConnection
             If Not IO.File.Exists(path) Then
                 Throw New IO.FileNotFoundException("The database file cannot be found. Check the path to the database. [ Data Source = " & path & " ]", path)
             End If
-            Inner = New SqliteConnection("Data Source=" & path & ";Version=3")
-            Inner.Open()
-        End Sub
+            Dim connection As New SqliteConnection("Data Source=" & path & ";Version=3")
+            connection.Open()
+            Return connection
+        End Function
 
         Public Overrides Sub Close()
             If Inner IsNot Nothing Then
@@ -405,7 +410,7 @@ Namespace System.Data.SqlServerCe
         ''' <summary>True when the file passes SQLite's integrity check.</summary>
         Public Function Verify() As Boolean
             Try
-                Using connection As SqliteConnection = OpenFile(_path)
+                Using connection As SqliteConnection = SqlCeConnection.OpenFile(_path)
                     Using command As New SqliteCommand("PRAGMA integrity_check", connection)
                         Return CStr(command.ExecuteScalar()) = "ok"
                     End Using
@@ -420,7 +425,7 @@ Namespace System.Data.SqlServerCe
             Dim target As String = If(connectionString Is Nothing, _path, SqlCeConnection.FilePath(connectionString))
             Dim rebuilt As String = target & ".repair"
             If IO.File.Exists(rebuilt) Then IO.File.Delete(rebuilt)
-            Using source As SqliteConnection = OpenFile(target), copy As New SqliteConnection("Data Source=" & rebuilt & ";Version=3")
+            Using source As SqliteConnection = SqlCeConnection.OpenFile(target), copy As New SqliteConnection("Data Source=" & rebuilt & ";Version=3")
                 copy.Open()
                 Dim tables As New List(Of String)
                 Using command As New SqliteCommand("SELECT name, sql, type FROM sqlite_master WHERE sql IS NOT NULL AND name NOT LIKE 'sqlite_%' ORDER BY type DESC", source)
@@ -479,14 +484,5 @@ Namespace System.Data.SqlServerCe
                 End Try
             Next
         End Sub
-
-        Private Shared Function OpenFile(path As String) As SqliteConnection
-            If Not IO.File.Exists(path) Then
-                Throw New IO.FileNotFoundException("The database file cannot be found. [ Data Source = " & path & " ]", path)
-            End If
-            Dim connection As New SqliteConnection("Data Source=" & path & ";Version=3")
-            connection.Open()
-            Return connection
-        End Function
     End Class
 End Namespace
