@@ -454,10 +454,9 @@ Partial Public Class mychecksums
     End Sub
 
     Public Sub sort_listbox(ByRef lbox As System.Windows.Forms.ListBox)
-        Dim items() As String = lbox.Items.Cast(Of Object)().Select(Function(item) item.ToString()).ToArray()
-        Array.Sort(items, StringComparer.Ordinal)
-        lbox.Items.Clear()
-        lbox.Items.AddRange(items)
+        ' Switching Sorted on sorts the items with the list box's own text comparison.
+        lbox.Sorted = False
+        lbox.Sorted = True
     End Sub
     Public Sub remove_listbox_duplicates()
         Dim xrow As Long
