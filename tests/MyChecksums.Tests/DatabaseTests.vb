@@ -11,7 +11,7 @@ Public Class DatabaseTests
     End Sub
 
     Private Shared Function Names(grid As DataGridView) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
+        Return GridRows(grid).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
     End Function
 
     <Fact>
@@ -56,11 +56,6 @@ Public Class DatabaseTests
         Assert.Equal(0, New checksumsTableAdapter().GetDataForId(id).Rows.Count)
         Assert.Equal(0, New InfoTableAdapter().GetDataByid(id).Rows.Count)
         CloseForms()
-    End Sub
-
-    Private Shared Sub CellClick(grid As DataGridView, column As Integer, row As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
-        Application.DoEvents()
     End Sub
 
     <Fact>
@@ -129,7 +124,7 @@ Public Class DatabaseTests
             form.show_advanced_options_on_tabs.CheckState = CheckState.Checked
             Click(form.load_by_volume)
             Assert.Equal({"vol1", "vol2"}, Names(form.DataGridView7))
-            Assert.Equal({"2", "1"}, form.DataGridView7.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(1).Value)))
+            Assert.Equal({"2", "1"}, GridRows(form.DataGridView7).Select(Function(r) CStr(r.Cells(1).Value)))
             form.DataGridView7.CurrentCell = form.DataGridView7.Rows(0).Cells(0)
             form.ShowAllFoldersInDatabaseForThisVolumeToolStripMenuItem.PerformClick()
             Assert.Equal({"show1", "show2"}, Names(form.DataGridView4))

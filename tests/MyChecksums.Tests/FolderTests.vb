@@ -1,10 +1,6 @@
 Public Class FolderTests
     Private Const Fn As Integer = 15
 
-    Private Shared Function GridRows(grid As DataGridView) As List(Of DataGridViewRow)
-        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
-    End Function
-
     ''' <summary>Get Fld on one folder: the folder dialog opens on the start folder and is answered OK.</summary>
     Private Shared Sub GetFld(form As Global.MyChecksums.mychecksums, folder As String)
         form.getfilestart.Text = folder
@@ -45,13 +41,9 @@ Public Class FolderTests
     Public Sub J08_DroppedFoldersAndGetAllBecomeRows()
         Dim form = StartForm()
         Dim music As String = NewFolder("music")
-        Dim drop As New DataObject(DataFormats.FileDrop, {MakeShow(music, "show2"), MakeShow(music, "show1")})
         Using dialogs As New Dialogs()
-            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.DataGridView3, {New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
-            Dim waited As Stopwatch = Stopwatch.StartNew()
-            Do Until GridRows(form.DataGridView3).Count = 2 AndAlso form.Cursor = Cursors.Default OrElse waited.Elapsed.TotalSeconds > 20
-                Application.DoEvents()
-            Loop
+            Drop(form.DataGridView3, MakeShow(music, "show2"), MakeShow(music, "show1"))
+            WaitUntil(Function() GridRows(form.DataGridView3).Count = 2 AndAlso form.Cursor = Cursors.Default)
             Assert.Contains(dialogs.Texts, Function(t) t.StartsWith("folders added: 2"))
         End Using
         Assert.Equal({"show1", "show2"}, GridRows(form.DataGridView3).Select(Function(r) CStr(r.Cells(1).Value)))
@@ -124,7 +116,7 @@ Public Class FolderTests
         Dim form = StartForm()
         LoadedShow(form, "show1")
         form.ovr_vol.Text = "BACKUP0"
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ovr_vol, {EventArgs.Empty})
+        Raise(form.ovr_vol, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("BACKUP1", form.ovr_vol.Text)
         form.ovr_subfld.Text = "shows"
         Confirmed(form.Update_sel_loc)
@@ -155,8 +147,7 @@ Public Class FolderTests
         Dim form = StartForm()
         GetFld(form, MakeShow(NewFolder("music"), "show1"))
         Using dialogs As New Dialogs()
-            GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.DataGridView3, {New DataGridViewCellEventArgs(3, 0)})
-            Application.DoEvents()
+            CellClick(form.DataGridView3, 3, 0)
         End Using
         Dim viewer = Global.MyChecksums.My.MyProject.Forms.view_info_file
         Assert.True(viewer.Visible)
@@ -206,10 +197,7 @@ Public Class FolderTests
                 form.GetFolderToolStripMenuItem.PerformClick()
                 form.ListBox2.SelectedIndex = 0
                 form.ShowInNotepadToolStripMenuItem.PerformClick()
-                Dim waited As Stopwatch = Stopwatch.StartNew()
-                Do Until File.Exists(received) OrElse waited.Elapsed.TotalSeconds > 10
-                    Application.DoEvents()
-                Loop
+                WaitUntil(Function() File.Exists(received), 10)
                 Assert.Equal({"Browse For Folder"}, dialogs.Texts)
             End Using
             Threading.Thread.Sleep(200)

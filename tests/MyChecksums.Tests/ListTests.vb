@@ -7,13 +7,9 @@ Public Class ListTests
         File.WriteAllText(Path.Combine(showB, "b.md5"), "")
         File.WriteAllText(Path.Combine(showB, "x.wav"), "")
         File.WriteAllText(Path.Combine(showA, "a.ffp"), "")
-        Dim drop As New DataObject(DataFormats.FileDrop, {showB, showA, Path.Combine(showB, "b.md5"), Path.Combine(showB, "x.wav")})
         Using dialogs As New Dialogs()
-            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ListBox2, {New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
-            Dim waited As Stopwatch = Stopwatch.StartNew()
-            Do Until dialogs.Texts.Count > 0 OrElse waited.Elapsed.TotalSeconds > 20
-                Application.DoEvents()
-            Loop
+            Drop(form.ListBox2, showB, showA, Path.Combine(showB, "b.md5"), Path.Combine(showB, "x.wav"))
+            WaitUntil(Function() dialogs.Texts.Count > 0)
             Assert.Equal({"file extension must be md5, st5, ffp, nfo, txt - discarded: " & Path.Combine(showB, "x.wav") & vbCrLf}, dialogs.Texts)
         End Using
         Dim marker As String = "\\" & Path.DirectorySeparatorChar

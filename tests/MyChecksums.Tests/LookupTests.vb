@@ -8,7 +8,7 @@ Public Class LookupTests
             Click(form.lookup_from_clipboard)
             Assert.Empty(dialogs.Texts)
         End Using
-        Dim rows = form.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        Dim rows = GridRows(form.DataGridView1)
         Dim matched = rows.Single(Function(r) r.Cells(0).Value = "0123456789abcdef0123456789abcdef")
         Assert.Equal("show1", matched.Cells(7).Value)
         Assert.Contains(rows, Function(r) r.Cells(3).Value = "fedcba9876543210fedcba9876543210" AndAlso r.Cells(0).Value = "")

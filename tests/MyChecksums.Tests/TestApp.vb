@@ -69,6 +69,35 @@ Friend Module TestApp
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The rows of a grid, without the new-row placeholder.</summary>
+    Public Function GridRows(grid As DataGridView) As List(Of DataGridViewRow)
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+    End Function
+
+    ''' <summary>Raises a control's event as a user's action does, through its protected On... method.</summary>
+    Public Sub Raise(control As Control, onMethod As String, args As EventArgs)
+        control.GetType().GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Clicks a grid cell.</summary>
+    Public Sub CellClick(grid As DataGridView, column As Integer, row As Integer)
+        Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(column, row))
+    End Sub
+
+    ''' <summary>Drops files or folders on a control, as from a file manager.</summary>
+    Public Sub Drop(control As Control, ParamArray paths() As String)
+        Raise(control, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    ''' <summary>Lets the window's timers and events run until done, or for at most the given seconds.</summary>
+    Public Sub WaitUntil(done As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim waited As Stopwatch = Stopwatch.StartNew()
+        Do Until done() OrElse waited.Elapsed.TotalSeconds > seconds
+            Application.DoEvents()
+        Loop
+    End Sub
+
     ''' <summary>A folder of its own for one test.</summary>
     Public Function NewFolder(name As String) As String
         Dim folder As String = Path.Combine(Scratch, name & "-" & Guid.NewGuid().ToString("N").Substring(0, 6))
