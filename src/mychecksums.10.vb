@@ -300,7 +300,7 @@ Partial Public Class mychecksums
                 orig_flds = tbl.Rows(0).Item(5).ToString
                 status = tbl.Rows(0).Item(4).ToString
                 extra = tbl.Rows(0).Item(7).ToString
-                ' A stored True is shown as -1, matching the gen_ck convention.
+                ' A stored True becomes -1, matching the gen_ck convention.
                 If tbl.Rows(0).Item(3).ToString = "True" Then
                     gen_ck = -1
                 End If
@@ -312,7 +312,7 @@ Partial Public Class mychecksums
         DataGridView3.Rows(rw).Cells(9).Value = db_fmt
         DataGridView3.Rows(rw).Cells(dgv4_col_orig_fld).Value = orig_flds
         DataGridView3.Rows(rw).Cells(11).Value = status
-        DataGridView3.Rows(rw).Cells(12).Value = gen_ck
+        DataGridView3.Rows(rw).Cells(12).Value = CBool(gen_ck)
         DataGridView3.Rows(rw).Cells(13).Value = extra
     End Sub
     Private Sub DataGridView3_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView3.DragDrop

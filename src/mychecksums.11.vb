@@ -235,13 +235,13 @@ Partial Public Class mychecksums
                     Dim isscan As Long
                     isscan = 0
                     If dt.Rows(x)(3).ToString = "True" Then
-                        ' True stored in a Long becomes -1, so the cell gets 0 or -1.
+                        ' True stored in a Long becomes -1; the cell gets it back as a Boolean.
                         isscan = True
                     End If
                     ' Column order matters elsewhere: column 9 gets sa, which delete passes as the
                     ' id, and the trailing p fills column 10 (dgv4_col_orig_fld), the name used to
                     ' restore a rejected rename and as the old name in the rename query.
-                    DataGridView4.Rows.Add(p, pt, ss, scs, sst5, isscan, sffp, sid, pe, sa, p)
+                    DataGridView4.Rows.Add(p, pt, ss, scs, sst5, CBool(isscan), sffp, sid, pe, sa, p)
                 Next
                 Select Case mode
                     Case "g", "ge"

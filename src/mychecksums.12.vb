@@ -78,7 +78,7 @@ Partial Public Class mychecksums
         ProgressBar1.Maximum = My.Computer.FileSystem.GetFiles(fld).Count
         initial_cncl()
         Try
-            For Each sFile In My.Computer.FileSystem.GetFiles(fld)
+            For Each sFile In My.Computer.FileSystem.GetFiles(fld).OrderBy(Function(f) f, StringComparer.OrdinalIgnoreCase)
                 ' Cancel is signalled only through the button caption, compared as the exact text
                 ' "Canceled".
                 If cncl.Text = "Canceled" Then Exit For
@@ -119,8 +119,8 @@ Partial Public Class mychecksums
                                             fld_id_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
                                             fld_date_modified_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
                                             If drs_folders_tmp.Rows(0).Item(3).ToString = "True" Then
-                                                ' Assigning True to a Long stores -1, so the grid
-                                                ' cell gets -1, not 1.
+                                                ' Assigning True to a Long stores -1, which the
+                                                ' grid cell gets back as a Boolean.
                                                 fld_for_red_bk = True
                                             End If
                                         End If
@@ -140,7 +140,7 @@ Partial Public Class mychecksums
                                             ' cell 14 (dgv3_col_msg) and cur_folder is cell 15
                                             ' (dgv3_col_fn). Format(0, "#") gives "", so zero
                                             ' counts show as blank cells.
-                                            .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(fld_cnt, "#"), Format(cur_crc, "#"), Format(ff, "#"), Format(cs, "#"), ff_last_modified, fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, fld_for_red_bk, fld_date_modified_tmp, msg, cur_folder)
+                                            .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(fld_cnt, "#"), Format(cur_crc, "#"), Format(ff, "#"), Format(cs, "#"), CBool(ff_last_modified), fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, CBool(fld_for_red_bk), fld_date_modified_tmp, msg, cur_folder)
                                         End With
                                         cnt += 1
                                     End If
@@ -199,7 +199,7 @@ Partial Public Class mychecksums
                         ceiling = min_last_mod_date 'min_last_mod_date is really the bottom, the ceiling is max_last_mod_date
                     End If
                     With DataGridView3.Rows
-                        .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(fld_cnt, "#"), Format(cur_crc, "#"), Format(ff, "#"), Format(cs, "#"), ff_last_modified, fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, fld_for_red_bk, fld_date_modified_tmp, msg, cur_folder)
+                        .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(fld_cnt, "#"), Format(cur_crc, "#"), Format(ff, "#"), Format(cs, "#"), CBool(ff_last_modified), fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, CBool(fld_for_red_bk), fld_date_modified_tmp, msg, cur_folder)
                     End With
                     cnt += 1
                     'end handle last folder

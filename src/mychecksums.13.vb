@@ -208,7 +208,7 @@ Partial Public Class mychecksums
             ' come in.
             For Each foundFile As String In My.Computer.FileSystem.GetFiles(fld)
                 If (is_mcs_gen_file(foundFile) = True) Then
-                    If foundFile <> fld + "\" + strip_fld_root(fld) + mc_suffix Then
+                    If foundFile <> fld + IO.Path.DirectorySeparatorChar + strip_fld_root(fld) + mc_suffix Then
                         If rename_from_to_gen_file > "" Then
                             DataGridView3.Rows.Item(grid3_row).Cells(dgv3_col_msg).Value = "folder has too many generated " & mc_suffix & " files to choose from"
                             err_cnt += 1
@@ -291,14 +291,14 @@ Partial Public Class mychecksums
                 size = dt.Rows.Item(0).Item(4).ToString
                 newfiles = dt.Rows.Item(0).Item(7).ToString
                 If dt.Rows.Item(0).Item(3).ToString = "True" Then
-                    ' Assigning True to a Long stores -1, so cell 12 gets -1 or 0.
+                    ' Assigning True to a Long stores -1; cell 12 gets it back as a Boolean.
                     uid = True
                 End If
                 DataGridView3.Rows.Item(grid3_row).Cells(8).Value = mydate
                 DataGridView3.Rows.Item(grid3_row).Cells(9).Value = notes
                 DataGridView3.Rows.Item(grid3_row).Cells(dgv4_col_orig_fld).Value = folder
                 DataGridView3.Rows.Item(grid3_row).Cells(11).Value = size
-                DataGridView3.Rows.Item(grid3_row).Cells(12).Value = uid
+                DataGridView3.Rows.Item(grid3_row).Cells(12).Value = CBool(uid)
                 DataGridView3.Rows.Item(grid3_row).Cells(13).Value = newfiles
             End If
         Catch ex As Exception

@@ -157,7 +157,7 @@ Partial Public Class mychecksums
 
 #End Region
 
-    Private Sub show_advanced_options_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles show_advanced_options_on_tabs.CheckStateChanged
+    Private Sub show_advanced_options_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles show_advanced_options_on_tabs.CheckedChanged
 
         ' set_show_advanced_options runs on both check and uncheck; the message appears only when
         ' unchecking.
@@ -585,7 +585,7 @@ Partial Public Class mychecksums
                     End If
                     ' The values must follow the DataGridView4 column order. name is added twice
                     ' so that column 10 (dgv4_col_orig_fld) keeps the name as read from the db.
-                    DataGridView4.Rows.Add({name, modified_date_local, seq, status, plc, temp_select, vol, _
+                    DataGridView4.Rows.Add({name, modified_date_local, seq, status, plc, CBool(temp_select), vol, _
                                                            orig_fld, last_seen, size _
                                                            , name})
                 Next

@@ -45,7 +45,7 @@ Partial Public Class mychecksums
         Dim MyDomain As AppDomain = AppDomain.CurrentDomain
 
         If in_debug_mode = True Then
-            work_folder = "c:\Users\devuser\Documents\mychecksums"
+            work_folder = IO.Path.GetFullPath("c:\Users\devuser\Documents\mychecksums")
             test_utf.Visible = True
         Else
             work_folder = System.Windows.Forms.Application.StartupPath()
@@ -126,7 +126,7 @@ Partial Public Class mychecksums
             ' A saved size is applied by shifting each baseline by the saved form size minus the
             ' current one. The baselines are then re-read from the controls so that later resizes
             ' scale from the saved size.
-            If My.Settings.view_db_height > 0 Then
+            If My.Settings.mcs_height > 0 Then
                 form_height = My.Settings.mcs_height
                 form_width = My.Settings.mcs_width
                 ListBox2.Width = listbox2_width - Me.Width + form_width
@@ -204,7 +204,7 @@ Partial Public Class mychecksums
             ptr_file_array = -1
 
             ' For non-text clipboard data, the counts below are still written, all empty.
-            If cb_data.GetDataPresent(DataFormats.Text) Then
+            If cb_data IsNot Nothing AndAlso cb_data.GetDataPresent(DataFormats.Text) Then
                 i_str = cb_data.GetData(DataFormats.Text)
                 ' Every occurrence of "Checksums " is removed, not only a leading one.
                 i_str = Replace(i_str, "Checksums ", "")

@@ -200,7 +200,7 @@ Partial Public Class mychecksums
                     ' work_folder\generated_files is read instead. "gen_cs" does not do this.
                     If ms_direct_gen = 0 Then
 
-                        name_of_generated_file = work_folder & "\" & generated_files_folder & "\" _
+                        name_of_generated_file = work_folder & IO.Path.DirectorySeparatorChar & generated_files_folder & IO.Path.DirectorySeparatorChar _
                             & strip_fld_root(fld) & mc_suffix
 
                         If My.Computer.FileSystem.FileExists(name_of_generated_file) = True Then
@@ -262,8 +262,8 @@ Partial Public Class mychecksums
                         ' zero counts show as blank cells.
                         .Add(True, strip_fld_root(fld), Format(fld_date_to_use, date_fmt_combo.Text), _
                             Format(tot_cnt_files_direct_in_folder, "#"), Format(tot_cnt, "#"), Format(tot_cnt_listed, "#"), _
-                            Format(tot_cnt_checked, "#"), ms_direct_gen, gen_at_db, gen_by_db, _
-                            mc_v_db, fld_root_cs, load_db, fld_orig_db, _
+                            Format(tot_cnt_checked, "#"), CBool(ms_direct_gen), gen_at_db, gen_by_db, _
+                            mc_v_db, fld_root_cs, CBool(load_db), fld_orig_db, _
                               err_msg, fld)
 
                         tot_folders = tot_folders + 1

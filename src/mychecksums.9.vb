@@ -168,7 +168,7 @@ Partial Public Class mychecksums
 
                         dir_info = My.Computer.FileSystem.GetFileInfo(foundfile)
                         last_mod_date = Format(dir_info.LastWriteTime, date_fmt_combo.Text)
-                        view_info_file.DataGridView1.Rows.Add(info_match, short_fld, foundfile, last_mod_date)
+                        view_info_file.DataGridView1.Rows.Add(CBool(info_match), short_fld, foundfile, last_mod_date)
                 End Select
             Case "cs"
                 Select Case mode
@@ -265,7 +265,7 @@ Partial Public Class mychecksums
             DataGridView3.Rows(grid3_row).Cells(9).Value = Format(last_info_tbl - update_folder_only, "#")
             DataGridView3.Rows(grid3_row).Cells(dgv4_col_orig_fld).Value = Format(last_ffp_tbl, "#")
             DataGridView3.Rows(grid3_row).Cells(11).Value = Format(last_md5_tbl, "#")
-            DataGridView3.Rows(grid3_row).Cells(12).Value = mycs_gen
+            DataGridView3.Rows(grid3_row).Cells(12).Value = CBool(mycs_gen)
             DataGridView3.Rows(grid3_row).Cells(13).Value = volume_pk
             Application.DoEvents()
         Catch ex As Exception
@@ -329,7 +329,7 @@ Partial Public Class mychecksums
                         ' part of fld is put back in front.
                         full_file = Mid(fld, 1, Len(fld) - Len(strip_fld_root(fld))) & info_tbl(j)
                     Else
-                        full_file = fld & "\" & info_tbl(j)
+                        full_file = fld & IO.Path.DirectorySeparatorChar & info_tbl(j)
                         If is_mcs_gen_file(info_tbl(j)) = -1 Then
                             If My.Computer.FileSystem.FileExists(full_file) Then
                             Else
@@ -455,7 +455,7 @@ Partial Public Class mychecksums
                         DataGridView3.Rows(grid3_row).Cells(9).Value = Format(old_total_files + Val(m_folders.Rows(0).Item(6).ToString), "#")
                         DataGridView3.Rows(grid3_row).Cells(dgv4_col_orig_fld).Value = Format(appndd_to_ffp + Val(m_folders.Rows(0).Item(5).ToString), "#")
                         DataGridView3.Rows(grid3_row).Cells(11).Value = Format(appndd_to_md5 + Val(m_folders.Rows(0).Item(4).ToString), "#")
-                        DataGridView3.Rows(grid3_row).Cells(12).Value = update_file
+                        DataGridView3.Rows(grid3_row).Cells(12).Value = CBool(update_file)
                         DataGridView3.Rows(grid3_row).Cells(13).Value = volume_pk
                         Application.DoEvents()
                     End If

@@ -72,6 +72,7 @@ Partial Public Class mychecksums
                     MsgBox("must select at least one extension to load its checksums into the database")
                     last_ext_selected = 0
                     Me.Cursor = Cursors.Default
+                    clear_cancl_advanced()
                     Exit Sub
                 End If
         End Select

@@ -196,9 +196,9 @@ Public Class view_info_db
         End Try
 
         Try
-            ' The Rtf setter throws on text that is not RTF, which is how plain .info files end up
-            ' in the catch.
-            RichTextBox1.Rtf = save_ts
+            ' Only text that starts as RTF goes to the Rtf setter; plain .info files, and RTF that
+            ' the setter rejects, are shown as text.
+            If Mid(save_ts, 1, 5) = "{\rtf" Then RichTextBox1.Rtf = save_ts Else RichTextBox1.Text = save_ts
         Catch ex As Exception
             'if a normal .info file failed to convert then just output as text
             RichTextBox1.Text = save_ts

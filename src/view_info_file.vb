@@ -67,7 +67,7 @@ Public Class view_info_file
                     End If
                     Dim fi As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo(tfn)
                     Dim date_mod As String = Format(fi.LastWriteTime, mychecksums.date_fmt_combo.Text)
-                    DataGridView1.Rows.Add(row_discard, mychecksums.strip_fld_root(tfn), tfn, date_mod)
+                    DataGridView1.Rows.Add(CBool(row_discard), mychecksums.strip_fld_root(tfn), tfn, date_mod)
                 End If
                 tfn = save_grid_foldername_full & "_mychecksums.txt"
                 If My.Computer.FileSystem.FileExists(tfn) Then
@@ -78,7 +78,7 @@ Public Class view_info_file
                     End If
                     Dim fi As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo(tfn)
                     Dim date_mod As String = Format(fi.LastWriteTime, mychecksums.date_fmt_combo.Text)
-                    DataGridView1.Rows.Add(row_discard, mychecksums.strip_fld_root(tfn), tfn, date_mod)
+                    DataGridView1.Rows.Add(CBool(row_discard), mychecksums.strip_fld_root(tfn), tfn, date_mod)
                 Else
                     tfn = mychecksums.work_folder & "\" & "generated_files" & "\" & save_grid_foldername & "_mychecksums.txt"
                     If My.Computer.FileSystem.FileExists(tfn) Then
@@ -89,7 +89,7 @@ Public Class view_info_file
                         End If
                         Dim fi As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo(tfn)
                         Dim date_mod As String = Format(fi.LastWriteTime, mychecksums.date_fmt_combo.Text)
-                        DataGridView1.Rows.Add(row_discard, mychecksums.strip_fld_root(tfn), tfn, date_mod)
+                        DataGridView1.Rows.Add(CBool(row_discard), mychecksums.strip_fld_root(tfn), tfn, date_mod)
                     End If
                 End If
 
@@ -147,8 +147,9 @@ Public Class view_info_file
             Exit Sub
         End Try
         Try
-            ' Content that is not valid RTF throws here and is shown as plain text instead.
-            RichTextBox1.Rtf = s_text
+            ' Only content that starts as RTF goes to the Rtf setter; other content, and RTF that
+            ' the setter rejects, is shown as plain text instead.
+            If Mid(s_text, 1, 5) = "{\rtf" Then RichTextBox1.Rtf = s_text Else RichTextBox1.Text = s_text
         Catch ex As Exception
             RichTextBox1.Text = s_text
         End Try

@@ -88,7 +88,8 @@ Public Class DatabaseTests
         Dim form = StartForm()
         Dim id As Integer = StoreFolder("show1", "0123456789abcdef0123456789abcdef")
         Dim info As New InfoTableAdapter()
-        info.InsertQuery(id, "a.txt", 1, Text.Encoding.ASCII.GetBytes("plain notes"), Date.Now)
+        Dim plain As String = "plain notes" & vbLf & "{set} C:\x"
+        info.InsertQuery(id, "a.txt", 1, Text.Encoding.ASCII.GetBytes(plain), Date.Now)
         info.InsertQuery(id, "b.rtf", 1, Text.Encoding.ASCII.GetBytes("{\rtf1\ansi rich notes}"), Date.Now)
         info.InsertQuery(id, "c.txt", 1, Text.Encoding.Unicode.GetPreamble().Concat(Text.Encoding.Unicode.GetBytes("wide notes")).ToArray(), Date.Now)
         Call New foldersTableAdapter().UpdateInfotot(3, "show1")
@@ -97,7 +98,7 @@ Public Class DatabaseTests
         CellClick(form.DataGridView4, 2, 0)
         Dim viewer = Global.MyChecksums.My.MyProject.Forms.view_info_db
         Assert.Equal({"a.txt", "b.rtf", "c.txt"}, Names(viewer.DataGridView1))
-        For Each shown In {"plain notes", "rich notes", "wide notes"}.Select(Function(text, row) New With {text, row})
+        For Each shown In {plain, "rich notes", "wide notes"}.Select(Function(text, row) New With {text, row})
             CellClick(viewer.DataGridView1, 0, shown.row)
             Assert.Equal(shown.text, viewer.RichTextBox1.Text.Trim())
         Next

@@ -73,13 +73,25 @@ Public Class FolderTests
         Confirmed(form.gen_sel)
         Assert.Equal(generated, File.ReadAllText(Path.Combine(renamed, "show1_mychecksums.txt_oldver001.txt")))
         Assert.Contains(";for folder: show1 live" & vbCrLf, File.ReadAllText(Path.Combine(renamed, "show1 live_mychecksums.txt")))
+        Dim elsewhere As String = MakeShow(NewFolder("music"), "show" & Guid.NewGuid().ToString("N"))
+        form.put_gen_in_other_folder.Checked = True
+        form.DataGridView3.Rows.Clear()
+        GetFld(form, elsewhere)
+        Confirmed(form.gen_sel)
+        Assert.True(File.Exists(Path.Combine(Application.StartupPath, "generated_files", Path.GetFileName(elsewhere) & "_mychecksums.txt")))
+        form.DataGridView3.Rows.Clear()
+        GetFld(form, elsewhere)
+        Dim row = GridRows(form.DataGridView3).Single()
+        Assert.Equal(True, row.Cells(7).FormattedValue)
+        Assert.NotEqual(Drawing.Color.PeachPuff, row.Cells(7).Style.BackColor)
         CloseForms()
     End Sub
 
     <Fact>
     Public Sub J10_LoadSelStoresChecksumsAndInfoFilesOnce()
         Dim form = StartForm()
-        LoadedShow(form, "show1")
+        Dim show As String = LoadedShow(form, "show1")
+        Assert.Equal(True, GridRows(form.DataGridView3)(0).Cells(12).FormattedValue)
         Click(form.show_last_id)
         Dim counts As String = form.last_id.Text
         Assert.Contains("Folders: 1", counts)
@@ -91,6 +103,18 @@ Public Class FolderTests
         Click(form.show_last_id)
         Assert.Equal(counts, form.last_id.Text)
         Assert.Equal(3, New checksums_for_folderTableAdapter().GetData("show1").Rows.Count)
+        File.WriteAllText(Path.Combine(show, "more.txt"), "more notes")
+        form.DataGridView3.Rows.Clear()
+        GetFld(form, show)
+        Dim row = GridRows(form.DataGridView3).Single()
+        Assert.Equal({True, True}, {row.Cells(7).FormattedValue, row.Cells(12).FormattedValue})
+        Confirmed(form.load_sel)
+        Assert.Equal(True, row.Cells(12).FormattedValue)
+        Click(form.show_last_id)
+        Assert.Contains("Captured info files: 3", form.last_id.Text)
+        form.view_db_from.Text = ""
+        Click(form.view_db)
+        Assert.Equal(True, form.DataGridView4.Rows(0).Cells(5).FormattedValue)
         CloseForms()
     End Sub
 
@@ -108,6 +132,10 @@ Public Class FolderTests
         Assert.Equal(0, New foldersTableAdapter().GetDataForFolderName("show1").Rows.Count)
         Assert.Equal(1, New foldersTableAdapter().GetDataForFolderName("show1 live").Rows.Count)
         Assert.True(File.Exists(Path.Combine(renamed, "show1 live_mychecksums.txt")))
+        form.DataGridView3.Rows.Clear()
+        GetFld(form, renamed)
+        Confirmed(form.load_sel)
+        Assert.Equal("folder name and generated file name are in sync - so nothing to try to rename from", GridRows(form.DataGridView3)(0).Cells(14).Value)
         CloseForms()
     End Sub
 
@@ -145,16 +173,25 @@ Public Class FolderTests
     <Fact>
     Public Sub J16_InfoColumnOpensTheInfoFilesOnDisk()
         Dim form = StartForm()
-        GetFld(form, MakeShow(NewFolder("music"), "show1"))
+        Dim show As String = MakeShow(NewFolder("music"), "show1")
+        File.WriteAllText(Path.Combine(show, "info.txt"), "notes of show1" & vbCrLf & "{set} C:\x é")
+        GetFld(form, show)
         Using dialogs As New Dialogs()
             CellClick(form.DataGridView3, 3, 0)
         End Using
         Dim viewer = Global.MyChecksums.My.MyProject.Forms.view_info_file
         Assert.True(viewer.Visible)
         Dim info = GridRows(viewer.DataGridView1).Single(Function(r) CStr(r.Cells(2).Value).EndsWith("info.txt"))
-        Assert.Contains("notes of show1", viewer.RichTextBox1.Text)
+        Assert.Equal({"notes of show1", "{set} C:\x é"}, viewer.RichTextBox1.Lines)
         info.Cells(0).Value = True
         Assert.Equal(";" & CStr(info.Cells(2).Value) & ";", GridRows(form.DataGridView3)(0).Cells(16).Value)
+        Using dialogs As New Dialogs()
+            CellClick(form.DataGridView3, 3, 0)
+        End Using
+        viewer = Global.MyChecksums.My.MyProject.Forms.view_info_file
+        Assert.Equal(True, GridRows(viewer.DataGridView1).Single(Function(r) CStr(r.Cells(2).Value).EndsWith("info.txt")).Cells(0).FormattedValue)
+        Confirmed(form.load_sel)
+        Assert.Empty(New InfoTableAdapter().GetDataByid(New foldersTableAdapter().GetDataForFolderName("show1").Rows(0).Item("id")).Rows)
         CloseForms()
     End Sub
 
@@ -214,16 +251,22 @@ Public Class FolderTests
         Dim lists As String = NewFolder("lists")
         File.WriteAllText(Path.Combine(lists, "showA.md5"), "0123456789abcdef0123456789abcdef *a.flac" & vbCrLf)
         File.WriteAllText(Path.Combine(lists, "showB.md5"), "fedcba9876543210fedcba9876543210 *b.flac" & vbCrLf)
+        ' Listed in the file system's order, not by name, the files of one name may come apart.
+        For Each name As String In {"showA", "showC"}
+            File.WriteAllText(Path.Combine(lists, name & ".txt"), "notes")
+            File.WriteAllText(Path.Combine(lists, name & ".ffp"), "a.flac:00000000000000000000000000000001" & vbCrLf)
+        Next
         Using dialogs As New Dialogs()
             form.load_by_filename.Checked = True
         End Using
         GetFld(form, lists)
         Dim rows = GridRows(form.DataGridView3)
-        Assert.Equal({"showA", "showB"}, rows.Select(Function(r) CStr(r.Cells(1).Value)))
+        Assert.Equal({"showA", "showB", "showC"}, rows.Select(Function(r) CStr(r.Cells(1).Value)))
+        Assert.Equal({"1", "1", "1"}, {rows(0).Cells(3).Value, rows(0).Cells(5).Value, rows(0).Cells(6).Value})
         rows(1).Cells(0).Value = False
         Confirmed(form.load_sel)
         Dim stored = New checksums_for_folderTableAdapter().GetData("showA")
-        Assert.Equal("0123456789abcdef0123456789abcdef", stored.Rows.Cast(Of DataRow)().Single().Item("checksum"))
+        Assert.Equal({"00000000000000000000000000000001", "0123456789abcdef0123456789abcdef"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r.Item("checksum"))).OrderBy(Function(c) c))
         Assert.Equal(0, New foldersTableAdapter().GetDataForFolderName("showB").Rows.Count)
         CloseForms()
     End Sub
@@ -271,6 +314,8 @@ Public Class FolderTests
         Confirmed(form.load_sel)
         Using dialogs As New Dialogs()
             form.show_advanced_options_on_tabs.CheckState = CheckState.Checked
+            Click(form.ext_process)
+            Assert.Equal("must select at least one extension to load its checksums into the database", dialogs.Texts.Last())
             Click(form.ext_scan)
             Dim found = GridRows(form.DataGridView5).Single()
             Assert.Equal({"jpg", "1"}, {found.Cells(1).Value, found.Cells(2).Value})

@@ -15,6 +15,11 @@ Public Class LookupTests
         Assert.Equal("2", form.DataGridView2.Rows(0).Cells(1).Value)
         Assert.Equal("1", form.DataGridView2.Rows(0).Cells(2).Value)
         Assert.Equal("1", form.DataGridView2.Rows(0).Cells(3).Value)
+        Clipboard.Clear()
+        Using dialogs As New Dialogs()
+            Click(form.lookup_from_clipboard)
+            Assert.Equal({"clipboard does not contain delimited text"}, dialogs.Texts)
+        End Using
         CloseForms()
     End Sub
 End Class
