@@ -342,7 +342,7 @@ Partial Public Class mychecksums
                                     If jpos = 0 Then
                                         ' Missing rows leave the given checksum, name and type
                                         ' blank, and take the folder from file_array.
-                                        DataGridView1.Rows.Add("", "", "", tmp_dt.Rows(xcol).Item(0).ToString, tmp_dt.Rows(xcol).Item(1).ToString, tmp_dt.Rows(xcol).Item(2).ToString, tmp_dt.Rows(xcol).Item(3).ToString, file_array(xrow), Format(CDate(tmp_dt.Rows(xcol).Item(4).ToString), date_fmt_combo.Text), tmp_dt.Rows(xcol).Item(5).ToString, tmp_dt.Rows(xcol).Item(6).ToString)
+                                        DataGridView1.Rows.Add("", "", "", tmp_dt.Rows(xcol).Item(0).ToString, tmp_dt.Rows(xcol).Item(1).ToString, tmp_dt.Rows(xcol).Item(2).ToString, CBool(tmp_dt.Rows(xcol).Item(3)), file_array(xrow), Format(CDate(tmp_dt.Rows(xcol).Item(4).ToString), date_fmt_combo.Text), tmp_dt.Rows(xcol).Item(5).ToString, tmp_dt.Rows(xcol).Item(6).ToString)
                                         DataGridView1.Rows(DataGridView1.RowCount - 1).Cells(3).Style.BackColor = Color.Pink
                                         bdata_type = tmp_dt.Rows(xcol).Item(2).ToString
                                         If bdata_type = "m" Then
@@ -509,7 +509,7 @@ Partial Public Class mychecksums
                 lb_datatable = checksums_with_folderTableAdapter1.GetData(checksum)
                 If lb_datatable.Rows.Count > 0 Then
                     For jpos = 0 To lb_datatable.Rows.Count - 1
-                        DataGridView1.Rows.Add(checksum, fn, type, lb_datatable.Rows(jpos).Item(0).ToString, lb_datatable.Rows(jpos).Item(1).ToString, lb_datatable.Rows(jpos).Item(2).ToString, lb_datatable.Rows(jpos).Item(3).ToString, lb_datatable.Rows(jpos).Item(4).ToString, Format(CDate(lb_datatable.Rows(jpos).Item(5).ToString), date_fmt_combo.Text), lb_datatable.Rows(jpos).Item(7).ToString, lb_datatable.Rows(jpos).Item(8).ToString)
+                        DataGridView1.Rows.Add(checksum, fn, type, lb_datatable.Rows(jpos).Item(0).ToString, lb_datatable.Rows(jpos).Item(1).ToString, lb_datatable.Rows(jpos).Item(2).ToString, CBool(lb_datatable.Rows(jpos).Item(3)), lb_datatable.Rows(jpos).Item(4).ToString, Format(CDate(lb_datatable.Rows(jpos).Item(5).ToString), date_fmt_combo.Text), lb_datatable.Rows(jpos).Item(7).ToString, lb_datatable.Rows(jpos).Item(8).ToString)
                         type_folder = type
                         If type_folder = "m" Then
                             cnt_m_matched = cnt_m_matched + 1

@@ -363,7 +363,7 @@ Partial Public Class mychecksums
                             If match = 0 Then
                                 reverse_lookup_rows_added = reverse_lookup_rows_added + 1
                                 'add missing item to datagridview1
-                                DataGridView1.Rows.Add("", "", "", lb_datatable.Rows(m)(0).ToString, lb_datatable.Rows(m)(1).ToString, lb_datatable.Rows(m)(2).ToString, lb_datatable.Rows(m)(3).ToString, lb_tbl(j), Format(CDate(lb_datatable.Rows(m)(4).ToString), date_fmt_combo.Text), lb_datatable.Rows(m)(5).ToString, lb_datatable.Rows(m)(6).ToString)
+                                DataGridView1.Rows.Add("", "", "", lb_datatable.Rows(m)(0).ToString, lb_datatable.Rows(m)(1).ToString, lb_datatable.Rows(m)(2).ToString, CBool(lb_datatable.Rows(m)(3)), lb_tbl(j), Format(CDate(lb_datatable.Rows(m)(4).ToString), date_fmt_combo.Text), lb_datatable.Rows(m)(5).ToString, lb_datatable.Rows(m)(6).ToString)
                                 DataGridView1.Rows(DataGridView1.RowCount - 1).Cells(3).Style.BackColor = Color.Pink
                                 'add to counts so that he first datagridview2 is correct threhsold colors are correct
                                 If lb_datatable.Rows(m)(2).ToString = "m" Then

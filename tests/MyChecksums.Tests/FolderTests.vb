@@ -211,8 +211,10 @@ Public Class FolderTests
         End Using
         Dim rows = GridRows(form.DataGridView1)
         Assert.Equal({"start of", lists}, {rows.First().Cells(0).Value, rows.First().Cells(1).Value})
-        Assert.Equal("show1", rows.Single(Function(r) CStr(r.Cells(4).Value) = "t1.flac").Cells(7).Value)
-        Assert.Contains(rows, Function(r) CStr(r.Cells(0).Value) = "" AndAlso CStr(r.Cells(4).Value) = "t2.wav")
+        Dim matched = rows.Single(Function(r) CStr(r.Cells(4).Value) = "t1.flac")
+        Assert.Equal({"show1", True}, {matched.Cells(7).Value, matched.Cells(6).Value})
+        Dim missing = rows.Single(Function(r) CStr(r.Cells(4).Value) = "t2.wav")
+        Assert.Equal({"", True}, {missing.Cells(0).Value, missing.Cells(6).Value})
         Assert.Equal("end of", rows.Last().Cells(0).Value)
         CloseForms()
     End Sub
