@@ -108,22 +108,28 @@ Partial Public Class mychecksums
                                         Dim fld_date_modified_tmp As String = ""
                                         Dim fld_id_tmp As String = ""
                                         Dim fld_for_red_bk As Long = 0
-                                        drs_folders_tmp = tad.GetDataForFolderName(strip_fld_root(cur_folder))
-                                        If drs_folders_tmp.Rows.Count > 0 Then
-                                            ' Folder row columns: 2 created, 3 flag, 4 id, 5
-                                            ' computer, 6 user, 7 modified. A missing row leaves
-                                            ' these blank.
-                                            fld_date_created_tmp = Format(CDate(drs_folders_tmp.Rows(0).Item(2).ToString), date_fmt_combo.Text)
-                                            fld_user_tmp = drs_folders_tmp.Rows(0).Item(6).ToString
-                                            fld_computer_tmp = drs_folders_tmp.Rows(0).Item(5).ToString
-                                            fld_id_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
-                                            fld_date_modified_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
-                                            If drs_folders_tmp.Rows(0).Item(3).ToString = "True" Then
-                                                ' Assigning True to a Long stores -1, which the
-                                                ' grid cell gets back as a Boolean.
-                                                fld_for_red_bk = True
+                                        ' A folder row that can't be read is noted in msg,
+                                        ' and the folder still gets its grid row.
+                                        Try
+                                            drs_folders_tmp = tad.GetDataForFolderName(strip_fld_root(cur_folder))
+                                            If drs_folders_tmp.Rows.Count > 0 Then
+                                                ' Folder row columns: 2 created, 3 flag, 4 id, 5
+                                                ' computer, 6 user, 7 modified. A missing row
+                                                ' leaves these blank.
+                                                fld_date_created_tmp = Format(CDate(drs_folders_tmp.Rows(0).Item(2).ToString), date_fmt_combo.Text)
+                                                fld_user_tmp = drs_folders_tmp.Rows(0).Item(6).ToString
+                                                fld_computer_tmp = drs_folders_tmp.Rows(0).Item(5).ToString
+                                                fld_id_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
+                                                fld_date_modified_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
+                                                If drs_folders_tmp.Rows(0).Item(3).ToString = "True" Then
+                                                    ' Assigning True to a Long stores -1, which
+                                                    ' the grid cell gets back as a Boolean.
+                                                    fld_for_red_bk = True
+                                                End If
                                             End If
-                                        End If
+                                        Catch ex As Exception
+                                            add_to_err_list(msg, "error: " & ex.Message)
+                                        End Try
                                         'We need a ceiling and a bottom, not just a bottom.                                
                                         Dim ceiling As DateTime
                                         ' The bottom is still its starting value only when no
@@ -181,17 +187,21 @@ Partial Public Class mychecksums
                     Dim fld_date_modified_tmp As String = ""
                     Dim fld_id_tmp As String = ""
                     Dim fld_for_red_bk As Long = 0
-                    drs_folders_tmp = tad.GetDataForFolderName(strip_fld_root(cur_folder))
-                    If drs_folders_tmp.Rows.Count > 0 Then
-                        fld_date_created_tmp = Format(CDate(drs_folders_tmp.Rows(0).Item(2).ToString), date_fmt_combo.Text)
-                        fld_user_tmp = drs_folders_tmp.Rows(0).Item(6).ToString
-                        fld_computer_tmp = drs_folders_tmp.Rows(0).Item(5).ToString
-                        fld_id_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
-                        fld_date_modified_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
-                        If drs_folders_tmp.Rows(0).Item(3).ToString = "True" Then
-                            fld_for_red_bk = True
+                    Try
+                        drs_folders_tmp = tad.GetDataForFolderName(strip_fld_root(cur_folder))
+                        If drs_folders_tmp.Rows.Count > 0 Then
+                            fld_date_created_tmp = Format(CDate(drs_folders_tmp.Rows(0).Item(2).ToString), date_fmt_combo.Text)
+                            fld_user_tmp = drs_folders_tmp.Rows(0).Item(6).ToString
+                            fld_computer_tmp = drs_folders_tmp.Rows(0).Item(5).ToString
+                            fld_id_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
+                            fld_date_modified_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
+                            If drs_folders_tmp.Rows(0).Item(3).ToString = "True" Then
+                                fld_for_red_bk = True
+                            End If
                         End If
-                    End If
+                    Catch ex As Exception
+                        add_to_err_list(msg, "error: " & ex.Message)
+                    End Try
                     Dim ceiling As DateTime
                     If min_last_mod_date = cur_timestamp.AddYears(-100) Then
                         ceiling = max_last_mod_date
@@ -448,18 +458,19 @@ Partial Public Class mychecksums
         Else
             Me.Cursor = Cursors.WaitCursor
             Try
-                Dim MCDBENGINE As New SqlServerCe.SqlCeEngine("Data Source = " & db_lb)
-                ' Verify runs first so a database that passes is never rewritten.
-                If Not MCDBENGINE.Verify Then
-                    If MsgBox("Mychecksums db fails verify - ok to continue with repair", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+                Using MCDBENGINE As New SqlServerCe.SqlCeEngine("Data Source = " & db_lb)
+                    ' Verify runs first so a database that passes is never rewritten.
+                    If Not MCDBENGINE.Verify Then
+                        If MsgBox("Mychecksums db fails verify - ok to continue with repair", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+                        Else
+                            ' Passing Nothing leaves the repair on the data source the engine was
+                            ' created with.
+                            MCDBENGINE.Repair(Nothing, SqlServerCe.RepairOption.RecoverCorruptedRows)
+                        End If
                     Else
-                        ' Passing Nothing leaves the repair on the data source the engine was
-                        ' created with.
-                        MCDBENGINE.Repair(Nothing, SqlServerCe.RepairOption.RecoverCorruptedRows)
+                        MsgBox("Mychecksums db verifies ok so no need for repair")
                     End If
-                Else
-                    MsgBox("Mychecksums db verifies ok so no need for repair")
-                End If
+                End Using
             Catch ex As Exception
                 MsgBox("Mychecksums db repair attempt failed" & vbCrLf & ex.Message)
             End Try
@@ -472,15 +483,16 @@ Partial Public Class mychecksums
         Else
             Me.Cursor = Cursors.WaitCursor
             Try
-                Dim info_ENGINE As New SqlServerCe.SqlCeEngine("Data Source = " & db_lb_info)
-                If Not info_ENGINE.Verify Then
-                    If MsgBox("Mychecksums Info db fails verify - ok to continue with repair", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+                Using info_ENGINE As New SqlServerCe.SqlCeEngine("Data Source = " & db_lb_info)
+                    If Not info_ENGINE.Verify Then
+                        If MsgBox("Mychecksums Info db fails verify - ok to continue with repair", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+                        Else
+                            info_ENGINE.Repair(Nothing, SqlServerCe.RepairOption.RecoverCorruptedRows)
+                        End If
                     Else
-                        info_ENGINE.Repair(Nothing, SqlServerCe.RepairOption.RecoverCorruptedRows)
+                        MsgBox("Mychecksums Info db verifies ok so no need for repair")
                     End If
-                Else
-                    MsgBox("Mychecksums Info db verifies ok so no need for repair")
-                End If
+                End Using
             Catch ex As Exception
                 MsgBox("Mychecksums Info db repair attempt failed" & vbCrLf & ex.Message)
             End Try

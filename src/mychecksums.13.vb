@@ -379,14 +379,16 @@ Partial Public Class mychecksums
             Exit Sub
         End Try
         If mode = "load_db_for_rename" Then
-            ' Each of the three steps records its own error and continues. The row is still
-            ' checked at the end even if a step failed.
+            ' A failed file rename stops here, so the database keeps the names on disk. Each
+            ' database step records its own error and continues, and the row is still checked at
+            ' the end even if one failed.
             Try
                 ' RenameFile takes a bare new name, not a path.
                 My.Computer.FileSystem.RenameFile(rename_from_to_gen_file, strip_fld_root(fld) + mc_suffix)
             Catch ex As Exception
                 err_cnt += 1
                 DataGridView3.Rows.Item(grid3_row).Cells(dgv3_col_msg).Value = "error renaming " & mc_suffix & "file to use folder name: " & ex.Message
+                Exit Sub
             End Try
 
             Try

@@ -145,7 +145,7 @@ Partial Public Class mychecksums
         If Len(volume) > 1 Then
             ' A volume that begins with "\\" or has ":" as its second character is used directly
             ' as a path, e.g. "D:" + "\photos" + "\" + "trip" gives "D:\photos\trip".
-            If Mid(volume, 1, 2) = "\\" Or Mid(volume, 2, 2) = ":" Then
+            If Mid(volume, 1, 2) = "\\" Or Mid(volume, 2, 1) = ":" Then
                 fld_fnd = volume & subfolder & "\" & fld
             End If
         End If

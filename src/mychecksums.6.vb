@@ -26,6 +26,7 @@ Partial Public Class mychecksums 'give access to form code from other projects
                 End Select
             Next
         Catch ex As Exception
+            add_to_err_list(err_list, "error: " & ex.Message)
         End Try
 
         Try
@@ -112,8 +113,9 @@ Partial Public Class mychecksums 'give access to form code from other projects
             Exit Sub
         End If
 
+        Dim objReader As System.IO.StreamReader = Nothing
         Try
-            Dim objReader As New System.IO.StreamReader(theFile)
+            objReader = New System.IO.StreamReader(theFile)
             Dim line As String
             Dim numb_of_eq As Long
             Dim mystart As String
@@ -157,6 +159,7 @@ Partial Public Class mychecksums 'give access to form code from other projects
             load_settings()
             My.Settings.Save() ' save updated settings to file
         Catch ex As Exception
+            If objReader IsNot Nothing Then objReader.Close()
             MsgBox("error on file: " & theFile)
         End Try
 
@@ -232,7 +235,13 @@ Partial Public Class mychecksums 'give access to form code from other projects
         ' Create or overwrite the file.
         Dim theFile As String = work_folder & "\settings\mychecksums.ini"
         ' CreateText replaces any existing file, so keys not written below are lost from it.
-        Dim fs As IO.StreamWriter = IO.File.CreateText(theFile)
+        Dim fs As IO.StreamWriter
+        Try
+            fs = IO.File.CreateText(theFile)
+        Catch ex As Exception
+            MsgBox("error on file: " & theFile & vbCrLf & ex.Message)
+            Exit Sub
+        End Try
 
         fs.WriteLine("getfilestart=" & My.Settings.getfilestart)
         fs.WriteLine("ext_array=" & My.Settings.ext_array)

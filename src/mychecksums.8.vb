@@ -317,8 +317,10 @@ Partial Public Class mychecksums
 
                 Case "gen_cs"
 
-                    ' Any error from the scan means no checksum file is written for this folder.
+                    ' Any error from the scan means no checksum file is written for this folder;
+                    ' the error shows in the msg column.
                     If err_msg > "" Then
+                        DataGridView3.Rows(grid3_row).Cells(dgv3_col_msg).Value = err_msg
                     Else
 
                         label_fld.Text = fld
@@ -344,33 +346,36 @@ Partial Public Class mychecksums
 
                             sh.Start()
 
-                            ' If the process cannot start, the exception is swallowed and md5_out
-                            ' stays "". The file is still written, with the header and
-                            ' fld_file_list only.
+                            ' If the process cannot start, the error goes into err_msg and no
+                            ' file is written. Stderr is read alongside stdout, so a tool that
+                            ' fills it can't block.
+                            Dim md5_err_read As Threading.Tasks.Task(Of String) = sh.StandardError.ReadToEndAsync()
                             md5_out = sh.StandardOutput.ReadToEnd()
-                            md5_err = sh.StandardError.ReadToEnd()
+                            md5_err = md5_err_read.Result
 
                             sh.WaitForExit()
                             sh.Close()
 
 
                         Catch ex As Exception
-
+                            add_to_err_list(err_msg, "error running md5deep: " & ex.Message)
                         End Try
 
                         Application.DoEvents()
 
                         ' The layout is three header lines, a blank line, the md5deep output, then
                         ' fld_file_list.
-                        all_folder_files_gth = gen_header_1 & Format(Now, "MM/dd/yy hh:mm:ss") & vbCrLf & _
+                        all_folder_files_gth = gen_header_1 & Format(Now, "MM/dd/yy HH:mm:ss") & vbCrLf & _
                             ";for folder: " & strip_fld_root(fld) & vbCrLf & _
                             ";by mychecksums.exe - http://groups.example/group/checksums" & vbCrLf & vbCrLf & _
                             md5_out & vbCrLf & fld_file_list
 
 
                         ' The file goes into the folder itself unless the box is checked. If
-                        ' writing there fails, it goes to the central folder instead.
-                        If put_gen_in_other_folder.Checked = True Then
+                        ' writing there fails, it goes to the central folder instead. With
+                        ' md5deep failed, it is not written at all.
+                        If err_msg > "" Then
+                        ElseIf put_gen_in_other_folder.Checked = True Then
                             gen_in_other_fld = -1
                         Else
                             Try

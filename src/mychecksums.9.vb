@@ -115,6 +115,9 @@ Partial Public Class mychecksums
                                 ffp_output = Proc_Info_st5.StandardOutput.ReadToEnd()
                                 ffp_error = Proc_Info_st5.StandardError.ReadToEnd()
                                 Proc_Info_st5.WaitForExit()
+                                ' shntool shows its progress on stderr, so only its exit code
+                                ' tells a failure.
+                                If Proc_Info_st5.ExitCode <> 0 Then add_to_err_list(err_list, "failed on st5: " & foundfile & "==" & ffp_error)
                                 Proc_Info_st5.Close()
                                 gen_txt = gen_txt & ffp_output
                                 tot_st5 = tot_st5 + 1
@@ -323,7 +326,7 @@ Partial Public Class mychecksums
                     End If
                 Next
 
-                For j = 1 To last_info_tbl
+                For j = 1 To Math.Min(last_info_tbl, UBound(info_tbl))
                     If load_by_filename.Checked Then
                         ' In by-filename mode, info_tbl holds paths without the root, so the root
                         ' part of fld is put back in front.

@@ -129,13 +129,12 @@ Partial Public Class mychecksums
                                         Case Else
                                             n = 0
                                             ' Slots are used from 1 and index 0 is never filled.
-                                            ' When the extension is not found, n ends past max on
-                                            ' an unset slot, so the test below fails and a new
-                                            ' slot is added.
-                                            Do Until n > max Or folders(n) = ext1
+                                            ' When the extension is not found, n ends past max,
+                                            ' so the test below fails and a new slot is added.
+                                            Do Until n > max OrElse folders(n) = ext1
                                                 n = n + 1
                                             Loop
-                                            If folders(n) = ext1 Then
+                                            If n <= max AndAlso folders(n) = ext1 Then
                                                 tot(n) = tot(n) + 1
                                                 Continue Do
                                             End If

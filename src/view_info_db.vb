@@ -180,8 +180,9 @@ Public Class view_info_db
                                 skip = 2
                             Case Else
                                 ' Without a byte-order mark, every byte from 0 becomes one
-                                ' character, stepping by the default skip of 1.
+                                ' character, stepping by 1.
                                 char_to_end = 0
+                                skip = 1
                         End Select
                         Do While char_to_end <= fc_bytes.Length - 1
                             save_ts = save_ts & Chr(fc_bytes(char_to_end).ToString)
@@ -230,6 +231,8 @@ Public Class view_info_db
                                Convert.ToUInt16(enc_ex.CharUnknownLow)), _
                 String.Format("U+{0:X4}", Convert.ToUInt16(enc_ex.CharUnknown))), _
              enc_ex.Index)
+        Catch dec_ex As DecoderFallbackException
+            Console.WriteLine("Unable to decode byte at index {0}", dec_ex.Index)
         End Try
     End Function
 
@@ -282,7 +285,7 @@ Public Class view_info_db
             If mychecksums.DataGridView3.Rows.Count > save_row Then
                 If mychecksums.DataGridView3.Rows(save_row).Cells(15).Value = save_grid_foldername_full Then
                     If DataGridView1.Rows(e.RowIndex).Cells(0).Value = True Then
-                        If InStr(1, mychecksums.DataGridView3.Rows(save_row).Cells(16).Value, ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";") > 0 Then
+                        If InStr(1, mychecksums.DataGridView3.Rows(save_row).Cells(16).Value, ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";") = 0 Then
                             mychecksums.DataGridView3.Rows(save_row).Cells(16).Value = mychecksums.DataGridView3.Rows(save_row).Cells(16).Value & ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";"
                         End If
                     Else

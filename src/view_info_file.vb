@@ -95,7 +95,7 @@ Public Class view_info_file
 
             End If
         Catch ex As Exception
-
+            MsgBox("error reading info files: " & ex.Message)
         End Try
 
         If DataGridView1.Rows.Count > 0 Then

@@ -401,6 +401,7 @@ Namespace System.Data.SqlServerCe
 
     ''' <summary>Checks and rebuilds a database file.</summary>
     Public Class SqlCeEngine
+        Implements IDisposable
         Private ReadOnly _path As String
 
         Public Sub New(connectionString As String)
@@ -445,6 +446,10 @@ Namespace System.Data.SqlServerCe
             SqliteConnection.ClearAllPools()
             IO.File.Copy(rebuilt, target, True)
             IO.File.Delete(rebuilt)
+        End Sub
+
+        ''' <summary>Each call opens and closes its own connection, so nothing is left to release.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
         Private Shared Sub CopyRows(source As SqliteConnection, copy As SqliteConnection, table As String)

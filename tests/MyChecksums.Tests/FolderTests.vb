@@ -84,6 +84,29 @@ Public Class FolderTests
         Dim row = GridRows(form.DataGridView3).Single()
         Assert.Equal(True, row.Cells(7).FormattedValue)
         Assert.NotEqual(Drawing.Color.PeachPuff, row.Cells(7).Style.BackColor)
+        form.put_gen_in_other_folder.Checked = False
+        ' A folder whose many broken links fill md5deep's error stream still gets its file.
+        Dim links As String = MakeShow(NewFolder("music"), "links")
+        For i As Integer = 1 To 600
+            Run("ln", "-s /nowhere " & New String("x"c, 150) & i & ".dat", links)
+        Next
+        form.DataGridView3.Rows.Clear()
+        GetFld(form, links)
+        Confirmed(form.gen_sel)
+        Assert.True(File.Exists(Path.Combine(links, "links_mychecksums.txt")))
+        ' A wav that shntool can't read, and then a missing md5deep, are reported and no file is
+        ' written.
+        Dim broken As String = MakeShow(NewFolder("music"), "broken")
+        File.WriteAllText(Path.Combine(broken, "bad.wav"), "not audio")
+        Dim untooled As String = MakeShow(NewFolder("music"), "untooled")
+        For Each folder As String In {broken, untooled}
+            If folder = untooled Then File.Delete(Path.Combine(Application.StartupPath, "md5deep.exe"))
+            form.DataGridView3.Rows.Clear()
+            GetFld(form, folder)
+            Confirmed(form.gen_sel)
+            Assert.NotEqual("", CStr(GridRows(form.DataGridView3).Single().Cells(14).Value))
+            Assert.False(File.Exists(Path.Combine(folder, Path.GetFileName(folder) & "_mychecksums.txt")), folder)
+        Next
         CloseForms()
     End Sub
 
