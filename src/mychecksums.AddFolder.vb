@@ -11,17 +11,17 @@ Partial Public Class mychecksums
                 ByRef err_cnt As Long, ByRef mode As String, ByVal grid3_row As Long)
 
 
-        Dim fld_file_list As String = ""
+        Dim gen_txt As String = ""
 
-        Dim oldest_file_date As Date
-        Dim newest_file_date As Date
-        Dim tot_cnt_listed As Long
-        Dim tot_cnt_checked As Long
-        Dim tot_cnt As Long
+        Dim last_date As Date
+        Dim last_date_alt As Date
+        Dim last_ffp_tbl As Long
+        Dim last_md5_tbl As Long
+        Dim file_cnt As Long
         Dim name_of_generated_file As String
 
-        Dim ms_direct_gen As Long
-        Dim ms_gen_ok As Long
+        Dim mycs_gen As Long
+        Dim mycs_gen_match As Long
         Dim new_gen_file As Long
         Dim gen_in_other_fld As Long
 
@@ -43,7 +43,7 @@ Partial Public Class mychecksums
         Dim ta_cksm As MyChecksumsDataSet1TableAdapters.checksumsTableAdapter
         Dim fld_date_to_use As Date
         Dim current_date As Date
-        Dim tot_cnt_files_direct_in_folder As Long
+        Dim last_info_tbl As Long
 
         fld_root = strip_fld_root(fld)
         ' Folders whose root name is sys_vol or recycle_bin are skipped entirely. No row is added
@@ -51,24 +51,24 @@ Partial Public Class mychecksums
         If fld_root = sys_vol Or fld_root = recycle_bin Then
         Else
 
-            tot_cnt = 0
+            file_cnt = 0
             current_date = Now()
-            oldest_file_date = current_date.AddYears(-100)
+            last_date = current_date.AddYears(-100)
 
-            newest_file_date = current_date.AddYears(max_info)
-            tot_cnt_listed = 0
-            tot_cnt_checked = 0
-            tot_cnt_files_direct_in_folder = 0
+            last_date_alt = current_date.AddYears(100)
+            last_ffp_tbl = 0
+            last_md5_tbl = 0
+            last_info_tbl = 0
 
 
-            ' The VB bound is inclusive, so each array has 10001 slots and arr_chks has 101.
-            Dim arr_fl(10000) As String
-            Dim arr_fl_gen(10000) As String
-            Dim arr_fle_date(10000) As String
-            Dim arr_fle_date_gen(10000) As String
-            Dim arr_fle_size(10000) As Long
-            Dim arr_fle_size_gen(10000) As Long
-            Dim arr_chks(100) As String
+            ' The VB bound is inclusive, so each array has 10001 slots and info_tbl has 101.
+            Dim ffp_tbl(max_cs) As String
+            Dim md5_tbl(max_cs) As String
+            Dim ffp_fn_tbl(max_cs) As String
+            Dim md5_fn_tbl(max_cs) As String
+            Dim ffp_gen_tbl(max_cs) As Long
+            Dim md5_gen_tbl(max_cs) As Long
+            Dim info_tbl(max_info) As String
 
             err_msg = ""
             Dim ta_folders As New MyChecksumsDataSet1TableAdapters.foldersTableAdapter
@@ -77,12 +77,12 @@ Partial Public Class mychecksums
             Dim md5_out As String = ""
             Dim md5_err As String = ""
 
-            fld_file_list = ""
+            gen_txt = ""
             new_gen_file = 0
 
 
-            ms_direct_gen = 0
-            ms_gen_ok = 0
+            mycs_gen = 0
+            mycs_gen_match = 0
             gen_in_other_fld = 0
 
             all_folder_files_gth = ""
@@ -96,10 +96,10 @@ Partial Public Class mychecksums
 
                     ' fld is passed even for files in subfolders, so all files found count toward
                     ' this one folder's totals.
-                    load_grid_add_folder_file(fl, err_msg, cnt, fld, tot_cnt, _
-                        tot_cnt_files_direct_in_folder, oldest_file_date, tot_cnt_listed, _
-                        tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, arr_fle_size, arr_fle_size_gen, _
-                        arr_chks, mode, fld_file_list, ms_direct_gen, ms_gen_ok, newest_file_date, grid3_row)
+                    load_grid_add_folder_file(fl, err_msg, cnt, fld, file_cnt, _
+                        last_info_tbl, last_date, last_ffp_tbl, _
+                        last_md5_tbl, ffp_tbl, md5_tbl, ffp_fn_tbl, md5_fn_tbl, ffp_gen_tbl, md5_gen_tbl, _
+                        info_tbl, mode, gen_txt, mycs_gen, mycs_gen_match, last_date_alt, grid3_row)
 
                 Next
 
@@ -120,10 +120,10 @@ Partial Public Class mychecksums
 
                             If cncl.Text = "Canceled" Then Exit For
 
-                            load_grid_add_folder_file(fl, err_msg, cnt, fld, tot_cnt, _
-                                tot_cnt_files_direct_in_folder, oldest_file_date, tot_cnt_listed, _
-                                tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, arr_fle_size, arr_fle_size_gen, _
-                                arr_chks, mode, fld_file_list, ms_direct_gen, ms_gen_ok, newest_file_date, grid3_row)
+                            load_grid_add_folder_file(fl, err_msg, cnt, fld, file_cnt, _
+                                last_info_tbl, last_date, last_ffp_tbl, _
+                                last_md5_tbl, ffp_tbl, md5_tbl, ffp_fn_tbl, md5_fn_tbl, ffp_gen_tbl, md5_gen_tbl, _
+                                info_tbl, mode, gen_txt, mycs_gen, mycs_gen_match, last_date_alt, grid3_row)
 
                         Next
 
@@ -140,10 +140,10 @@ Partial Public Class mychecksums
 
                                         If cncl.Text = "Canceled" Then Exit For
 
-                                        load_grid_add_folder_file(fl, err_msg, cnt, fld, tot_cnt, _
-                                            tot_cnt_files_direct_in_folder, oldest_file_date, tot_cnt_listed, _
-                                            tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, arr_fle_size, arr_fle_size_gen, _
-                                            arr_chks, mode, fld_file_list, ms_direct_gen, ms_gen_ok, newest_file_date, grid3_row)
+                                        load_grid_add_folder_file(fl, err_msg, cnt, fld, file_cnt, _
+                                            last_info_tbl, last_date, last_ffp_tbl, _
+                                            last_md5_tbl, ffp_tbl, md5_tbl, ffp_fn_tbl, md5_fn_tbl, ffp_gen_tbl, md5_gen_tbl, _
+                                            info_tbl, mode, gen_txt, mycs_gen, mycs_gen_match, last_date_alt, grid3_row)
 
                                     Next
 
@@ -198,17 +198,17 @@ Partial Public Class mychecksums
 
                     ' When no generated file was found in the folder itself, the copy in
                     ' work_folder\generated_files is read instead. "gen_cs" does not do this.
-                    If ms_direct_gen = 0 Then
+                    If mycs_gen = 0 Then
 
                         name_of_generated_file = work_folder & IO.Path.DirectorySeparatorChar & generated_files_folder & IO.Path.DirectorySeparatorChar _
                             & strip_fld_root(fld) & mc_suffix
 
                         If My.Computer.FileSystem.FileExists(name_of_generated_file) = True Then
 
-                            load_grid_add_folder_file(name_of_generated_file, err_msg, cnt, fld, tot_cnt, _
-                                tot_cnt_files_direct_in_folder, oldest_file_date, tot_cnt_listed, _
-                                tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, arr_fle_size, arr_fle_size_gen, _
-                                arr_chks, mode, fld_file_list, ms_direct_gen, ms_gen_ok, newest_file_date, grid3_row)
+                            load_grid_add_folder_file(name_of_generated_file, err_msg, cnt, fld, file_cnt, _
+                                last_info_tbl, last_date, last_ffp_tbl, _
+                                last_md5_tbl, ffp_tbl, md5_tbl, ffp_fn_tbl, md5_fn_tbl, ffp_gen_tbl, md5_gen_tbl, _
+                                info_tbl, mode, gen_txt, mycs_gen, mycs_gen_match, last_date_alt, grid3_row)
 
                         End If
 
@@ -248,10 +248,10 @@ Partial Public Class mychecksums
                     End Try
 
                     ' If no file changed the sentinel, the newest date is shown instead.
-                    If oldest_file_date = current_date.AddYears(-100) Then
-                        fld_date_to_use = newest_file_date
+                    If last_date = current_date.AddYears(-100) Then
+                        fld_date_to_use = last_date_alt
                     Else
-                        fld_date_to_use = oldest_file_date
+                        fld_date_to_use = last_date
                     End If
 
 
@@ -261,8 +261,8 @@ Partial Public Class mychecksums
                         ' (dgv3_col_msg) and fld at 15 (dgv3_col_fn). Format(0, "#") gives "", so
                         ' zero counts show as blank cells.
                         .Add(True, strip_fld_root(fld), Format(fld_date_to_use, date_fmt_combo.Text), _
-                            Format(tot_cnt_files_direct_in_folder, "#"), Format(tot_cnt, "#"), Format(tot_cnt_listed, "#"), _
-                            Format(tot_cnt_checked, "#"), CBool(ms_direct_gen), gen_at_db, gen_by_db, _
+                            Format(last_info_tbl, "#"), Format(file_cnt, "#"), Format(last_ffp_tbl, "#"), _
+                            Format(last_md5_tbl, "#"), CBool(mycs_gen), gen_at_db, gen_by_db, _
                             mc_v_db, fld_root_cs, CBool(load_db), fld_orig_db, _
                               err_msg, fld)
 
@@ -272,41 +272,41 @@ Partial Public Class mychecksums
 
                     cnt = cnt + 1
 
-                    ' Cells are highlighted when listed (5) or checked (6) differ from the total,
-                    ' when there are no files (4) or none directly in the folder (3), and when a
-                    ' generated file exists directly in the folder but ms_gen_ok stayed 0 (7).
-                    If tot_cnt <> tot_cnt_listed Then
+                    ' Cells are highlighted when the ffp (5) or md5 (6) count differs from the total,
+                    ' when there are no files (4) or no info files (3), and when a
+                    ' generated file exists directly in the folder but mycs_gen_match stayed 0 (7).
+                    If file_cnt <> last_ffp_tbl Then
                         DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(5).Style.BackColor = Color.PeachPuff
                     End If
 
-                    If tot_cnt <> tot_cnt_checked Then
+                    If file_cnt <> last_md5_tbl Then
                         DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(6).Style.BackColor = Color.PeachPuff
                     End If
 
-                    If tot_cnt = 0 Then
+                    If file_cnt = 0 Then
                         DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(4).Style.BackColor = Color.PeachPuff
                     End If
 
-                    If tot_cnt_files_direct_in_folder = 0 Then
+                    If last_info_tbl = 0 Then
                         DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(3).Style.BackColor = Color.PeachPuff
                     End If
 
-                    If ms_gen_ok = 0 And ms_direct_gen = -1 Then
+                    If mycs_gen_match = 0 And mycs_gen = -1 Then
                         DataGridView3.Rows(DataGridView3.Rows.Count() - 1).Cells(7).Style.BackColor = Color.PeachPuff
                     End If
 
                 Case "load_db"
 
 
-                    If oldest_file_date = current_date.AddYears(-100) Then
-                        fld_date_to_use = newest_file_date
+                    If last_date = current_date.AddYears(-100) Then
+                        fld_date_to_use = last_date_alt
                     Else
-                        fld_date_to_use = oldest_file_date
+                        fld_date_to_use = last_date
                     End If
 
-                    load_db_for_folder(fld, err_msg, tot_cnt_files_direct_in_folder, fld_date_to_use, _
-                        tot_cnt_listed, tot_cnt_checked, arr_fl, arr_fl_gen, arr_fle_date, arr_fle_date_gen, _
-                        arr_fle_size, arr_fle_size_gen, arr_chks, fld_file_list, ms_direct_gen, ta_folders, ta_cksm, ta_info, _
+                    load_db_for_folder(fld, err_msg, last_info_tbl, fld_date_to_use, _
+                        last_ffp_tbl, last_md5_tbl, ffp_tbl, md5_tbl, ffp_fn_tbl, md5_fn_tbl, _
+                        ffp_gen_tbl, md5_gen_tbl, info_tbl, gen_txt, mycs_gen, ta_folders, ta_cksm, ta_info, _
                         grid3_row)
 
 
@@ -364,11 +364,11 @@ Partial Public Class mychecksums
                         Application.DoEvents()
 
                         ' The layout is three header lines, a blank line, the md5deep output, then
-                        ' fld_file_list.
+                        ' gen_txt.
                         all_folder_files_gth = gen_header_1 & Format(Now, "MM/dd/yy HH:mm:ss") & vbCrLf & _
-                            ";for folder: " & strip_fld_root(fld) & vbCrLf & _
+                            gen_header_2 & strip_fld_root(fld) & vbCrLf & _
                             ";by mychecksums.exe - http://groups.example/group/checksums" & vbCrLf & vbCrLf & _
-                            md5_out & vbCrLf & fld_file_list
+                            md5_out & vbCrLf & gen_txt
 
 
                         ' The file goes into the folder itself unless the box is checked. If

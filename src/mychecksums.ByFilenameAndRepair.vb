@@ -37,22 +37,22 @@ Partial Public Class mychecksums
         If fn_strip_prefix = "System Volume Information" Or fn_strip_prefix = "$RECYCLE.BIN" Then
             Exit Sub
         End If
-        Dim cur_crc As Long = 0
+        Dim file_cnt As Long = 0
         Dim cur_timestamp As DateTime = Now
         ' A bottom of now minus 100 years means no update info was seen for the folder; the
-        ' ceiling is now plus max_info years.
+        ' ceiling is now plus 100 years.
         Dim min_last_mod_date As DateTime = cur_timestamp.AddYears(-100)
-        Dim max_last_mod_date As DateTime = cur_timestamp.AddYears(max_info)
-        Dim ff As Long = 0
-        Dim cs As Long = 0
-        Dim fld_cnt As Long = 0
-        Dim fnarr(10000) As String
-        Dim ffp(10000) As String
-        Dim md5(10000) As String
-        Dim st5(10000) As String
-        Dim ff_len(10000) As Long
-        Dim cs_len(10000) As Long
-        Dim inf(100) As String 'store mychecksums info file names with folders
+        Dim max_last_mod_date As DateTime = cur_timestamp.AddYears(100)
+        Dim last_ffp_tbl As Long = 0
+        Dim last_md5_tbl As Long = 0
+        Dim last_info_tbl As Long = 0
+        Dim ffp_tbl(max_cs) As String
+        Dim md5_tbl(max_cs) As String
+        Dim ffp_fn_tbl(max_cs) As String
+        Dim md5_fn_tbl(max_cs) As String
+        Dim ffp_gen_tbl(max_cs) As Long
+        Dim md5_gen_tbl(max_cs) As Long
+        Dim info_tbl(max_info) As String 'store mychecksums info file names with folders
         Dim msg As String = ""
         Dim i3 As Long = 0
         Dim i4 As Long = 0
@@ -65,9 +65,9 @@ Partial Public Class mychecksums
         Dim fld_id As Long = 0
         Dim fld_computer As String = ""
         Dim fld_user As String = ""
-        Dim err_list As String = ""
-        Dim ff_last_modified As Long = 0
-        Dim cs_last_writetime As Long = 0
+        Dim gen_txt As String = ""
+        Dim mycs_gen As Long = 0
+        Dim mycs_gen_match As Long = 0
         Dim cur_folder As String = ""
         Dim drs_folders_tmp As DataTable
 
@@ -100,8 +100,8 @@ Partial Public Class mychecksums
                                 'typical file found - send on to processing
                                 If cur_folder <> fld_full_name Then
 
-                                    ' A folder whose files left ff and cs at zero gets no row.
-                                    If ff > 0 Or cs > 0 Then 'finish writing out last saved folder processed
+                                    ' A folder whose files gave no ffp or md5 checksum gets no row.
+                                    If last_ffp_tbl > 0 Or last_md5_tbl > 0 Then 'finish writing out last saved folder processed
                                         Dim fld_computer_tmp As String = ""
                                         Dim fld_user_tmp As String = ""
                                         Dim fld_date_created_tmp As String = ""
@@ -146,28 +146,28 @@ Partial Public Class mychecksums
                                             ' cell 14 (dgv3_col_msg) and cur_folder is cell 15
                                             ' (dgv3_col_fn). Format(0, "#") gives "", so zero
                                             ' counts show as blank cells.
-                                            .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(fld_cnt, "#"), Format(cur_crc, "#"), Format(ff, "#"), Format(cs, "#"), CBool(ff_last_modified), fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, CBool(fld_for_red_bk), fld_date_modified_tmp, msg, cur_folder)
+                                            .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(last_info_tbl, "#"), Format(file_cnt, "#"), Format(last_ffp_tbl, "#"), Format(last_md5_tbl, "#"), CBool(mycs_gen), fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, CBool(fld_for_red_bk), fld_date_modified_tmp, msg, cur_folder)
                                         End With
                                         cnt += 1
                                     End If
                                     cur_folder = fld_full_name
-                                    ff = 0
-                                    cs = 0
-                                    fld_cnt = 0
-                                    ff_last_modified = 0
-                                    cs_last_writetime = 0
-                                    cur_crc = 0
+                                    last_ffp_tbl = 0
+                                    last_md5_tbl = 0
+                                    last_info_tbl = 0
+                                    mycs_gen = 0
+                                    mycs_gen_match = 0
+                                    file_cnt = 0
 
                                     ' The bottoms are recomputed from the fresh timestamp, so the
                                     ' sentinel comparison before the next folder's row still
                                     ' matches.
                                     cur_timestamp = Now
                                     min_last_mod_date = cur_timestamp.AddYears(-100)
-                                    max_last_mod_date = cur_timestamp.AddYears(max_info)
+                                    max_last_mod_date = cur_timestamp.AddYears(100)
                                     msg = ""
                                 End If
 
-                                load_grid_add_folder_file(sFile, msg, cnt, fld, cur_crc, fld_cnt, min_last_mod_date, ff, cs, fnarr, ffp, md5, st5, ff_len, cs_len, inf, mode, err_list, ff_last_modified, cs_last_writetime, max_last_mod_date, 0)
+                                load_grid_add_folder_file(sFile, msg, cnt, fld, file_cnt, last_info_tbl, min_last_mod_date, last_ffp_tbl, last_md5_tbl, ffp_tbl, md5_tbl, ffp_fn_tbl, md5_fn_tbl, ffp_gen_tbl, md5_gen_tbl, info_tbl, mode, gen_txt, mycs_gen, mycs_gen_match, max_last_mod_date, 0)
                         End Select
                     End If
                 Catch ex As Exception
@@ -179,7 +179,7 @@ Partial Public Class mychecksums
             ' Flushes the last folder; this block must be kept in step with the flush inside the
             ' loop.
             Try
-                If ff > 0 Or cs > 0 Then
+                If last_ffp_tbl > 0 Or last_md5_tbl > 0 Then
                     'finish writing out last saved folder processed
                     Dim fld_computer_tmp As String = ""
                     Dim fld_user_tmp As String = ""
@@ -209,7 +209,7 @@ Partial Public Class mychecksums
                         ceiling = min_last_mod_date 'min_last_mod_date is really the bottom, the ceiling is max_last_mod_date
                     End If
                     With DataGridView3.Rows
-                        .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(fld_cnt, "#"), Format(cur_crc, "#"), Format(ff, "#"), Format(cs, "#"), CBool(ff_last_modified), fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, CBool(fld_for_red_bk), fld_date_modified_tmp, msg, cur_folder)
+                        .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(last_info_tbl, "#"), Format(file_cnt, "#"), Format(last_ffp_tbl, "#"), Format(last_md5_tbl, "#"), CBool(mycs_gen), fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, CBool(fld_for_red_bk), fld_date_modified_tmp, msg, cur_folder)
                     End With
                     cnt += 1
                     'end handle last folder
@@ -241,17 +241,17 @@ Partial Public Class mychecksums
         Dim crc As Long = 0
         Dim cur_timestamp As DateTime = Now
         Dim min_last_mod_date As DateTime = cur_timestamp.AddYears(-100)
-        Dim max_last_mod_date As DateTime = cur_timestamp.AddYears(max_info)
-        Dim ff As Long = 0
-        Dim cs As Long = 0
-        Dim info As Long = 0
-        Dim fnarr(10000) As String
-        Dim ffp(10000) As String
-        Dim md5(10000) As String
-        Dim st5(10000) As String
-        Dim ff_len(10000) As Long
-        Dim cs_len(10000) As Long
-        Dim inf(100) As String 'store mychecksums info file names with folders
+        Dim max_last_mod_date As DateTime = cur_timestamp.AddYears(100)
+        Dim last_ffp_tbl As Long = 0
+        Dim last_md5_tbl As Long = 0
+        Dim last_info_tbl As Long = 0
+        Dim ffp_tbl(max_cs) As String
+        Dim md5_tbl(max_cs) As String
+        Dim ffp_fn_tbl(max_cs) As String
+        Dim md5_fn_tbl(max_cs) As String
+        Dim ffp_gen_tbl(max_cs) As Long
+        Dim md5_gen_tbl(max_cs) As Long
+        Dim info_tbl(max_info) As String 'store mychecksums info file names with folders
         Dim msg As String = ""
         Dim i3 As Long = 0
         Dim ff_cnt As Long = 0
@@ -268,19 +268,19 @@ Partial Public Class mychecksums
         Dim fld_id As Long = 0
         Dim fld_computer As String = ""
         Dim fld_user As String = ""
-        Dim err_list As String = ""
-        Dim ff_last_modified As Long = 0
-        Dim cs_last_writetime As Long = 0
+        Dim gen_txt As String = ""
+        Dim mycs_gen As Long = 0
+        Dim mycs_gen_match As Long = 0
         Dim j4 As Long = 0
         ff_cnt = 0
         cnt_records = 0
         dbrs_cur_ff = 0
         i4 = 0
         Try
-            For cnt1 = 1 To 5
+            For cnt1 = 1 To max_by_fn_ext_tbl
                 fle = fld & by_fn_ext_tbl(cnt1)
                 If My.Computer.FileSystem.FileExists(fle) Then
-                    cnt_cs(fle, msg, ff, cs, fnarr, ffp, md5, st5, ff_len, cs_len, "load_db")
+                    cnt_cs(fle, msg, last_ffp_tbl, last_md5_tbl, ffp_tbl, md5_tbl, ffp_fn_tbl, md5_fn_tbl, ffp_gen_tbl, md5_gen_tbl, "load_db")
                     cnt3 = InStrRev(fle, ".")
 
                     t5 = LCase(Mid(fle, cnt3 + 1, Len(fle) - cnt3))
@@ -288,13 +288,13 @@ Partial Public Class mychecksums
                     Select Case set_ext_type(t5)
                         Case "txt"
                             'save info files that may exist in this fld - later we'll check that date created on this info file and the date at which the data was refreshed are both after the most recent file new checksums were saved.
-                            info = info + 1
-                            ' Only 100 info file names are kept, in inf(1) to inf(100); later ones
+                            last_info_tbl = last_info_tbl + 1
+                            ' Only 100 info file names are kept, in info_tbl(1) to info_tbl(100); later ones
                             ' are dropped with one message.
-                            If info > 100 Then
+                            If last_info_tbl > max_info Then
                                 add_to_err_list(msg, "too many info files encountered in processing")
                             Else
-                                inf(info) = strip_fld_root(fle)
+                                info_tbl(last_info_tbl) = strip_fld_root(fle)
                             End If
 
                             ' Gen files lower max_last_mod_date to the earliest gen-file write
@@ -326,7 +326,7 @@ Partial Public Class mychecksums
 
         Dim ceiling As DateTime
         ' If no update info file or checksum list was found, the earliest gen-file time is used.
-        ' If no file was found at all, the ceiling stays at now plus max_info years.
+        ' If no file was found at all, the ceiling stays at now plus 100 years.
         If min_last_mod_date = cur_timestamp.AddYears(-100) Then
             ceiling = max_last_mod_date
         Else
@@ -336,7 +336,7 @@ Partial Public Class mychecksums
         ' This still runs when none of the five files exists, passing the starting ceiling and
         ' zero counts.
         Try
-            load_db_for_folder(fld, msg, info, ceiling, ff, cs, fnarr, ffp, md5, st5, ff_len, cs_len, inf, err_list, ff_last_modified, tad, ta, tai, grid3_row)
+            load_db_for_folder(fld, msg, last_info_tbl, ceiling, last_ffp_tbl, last_md5_tbl, ffp_tbl, md5_tbl, ffp_fn_tbl, md5_fn_tbl, ffp_gen_tbl, md5_gen_tbl, info_tbl, gen_txt, mycs_gen, tad, ta, tai, grid3_row)
         Catch ex As Exception
             add_to_err_list(msg, "error: " & ex.Message)
         End Try

@@ -500,7 +500,7 @@ Partial Public Class mychecksums
         '
         'lookup_from_clipboard
         '
-        Me.lookup_from_clipboard.Location = New System.Drawing.Point(8, dgv4_col_orig_fld)
+        Me.lookup_from_clipboard.Location = New System.Drawing.Point(8, 10)
         Me.lookup_from_clipboard.Margin = New System.Windows.Forms.Padding(4)
         Me.lookup_from_clipboard.Name = "lookup_from_clipboard"
         Me.lookup_from_clipboard.Size = New System.Drawing.Size(81, 76)
@@ -556,7 +556,7 @@ Partial Public Class mychecksums
         Me.cncl.Location = New System.Drawing.Point(864, 16)
         Me.cncl.Name = "cncl"
         Me.cncl.Size = New System.Drawing.Size(72, 28)
-        Me.cncl.TabIndex = dgv3_col_fn
+        Me.cncl.TabIndex = 15
         Me.cncl.Text = "Cancel"
         Me.cncl.UseVisualStyleBackColor = True
         '
@@ -804,7 +804,7 @@ Partial Public Class mychecksums
         Me.Update_sel_loc.Location = New System.Drawing.Point(456, 53)
         Me.Update_sel_loc.Name = "Update_sel_loc"
         Me.Update_sel_loc.Size = New System.Drawing.Size(109, 30)
-        Me.Update_sel_loc.TabIndex = dgv3_col_msg
+        Me.Update_sel_loc.TabIndex = 14
         Me.Update_sel_loc.Text = "Update Sel Vol"
         Me.Update_sel_loc.UseVisualStyleBackColor = True
         '
@@ -839,7 +839,7 @@ Partial Public Class mychecksums
         Me.Label7.Location = New System.Drawing.Point(184, 8)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(84, 17)
-        Me.Label7.TabIndex = dgv3_col_msg
+        Me.Label7.TabIndex = 14
         Me.Label7.Text = "Ovr Vol/Sub"
         '
         'ovr_vol
@@ -854,7 +854,7 @@ Partial Public Class mychecksums
         Me.ovr_subfld.Location = New System.Drawing.Point(188, 56)
         Me.ovr_subfld.Name = "ovr_subfld"
         Me.ovr_subfld.Size = New System.Drawing.Size(72, 22)
-        Me.ovr_subfld.TabIndex = dgv3_col_msg
+        Me.ovr_subfld.TabIndex = 14
         '
         'load_for_folder_rename
         '
@@ -872,7 +872,7 @@ Partial Public Class mychecksums
         Me.load_gen_only.Location = New System.Drawing.Point(4, 16)
         Me.load_gen_only.Name = "load_gen_only"
         Me.load_gen_only.Size = New System.Drawing.Size(156, 21)
-        Me.load_gen_only.TabIndex = dgv4_col_orig_fld
+        Me.load_gen_only.TabIndex = 10
         Me.load_gen_only.Text = "Load only Gen to db"
         Me.load_gen_only.UseVisualStyleBackColor = True
         '
@@ -1040,7 +1040,7 @@ Partial Public Class mychecksums
         Me.DataGridView7.Location = New System.Drawing.Point(92, 8)
         Me.DataGridView7.Name = "DataGridView7"
         Me.DataGridView7.RowTemplate.Height = 24
-        Me.DataGridView7.Size = New System.Drawing.Size(272, max_info)
+        Me.DataGridView7.Size = New System.Drawing.Size(272, 100)
         Me.DataGridView7.TabIndex = 5
         '
         'Column38
@@ -1342,13 +1342,13 @@ Partial Public Class mychecksums
         Me.repair_info.Margin = New System.Windows.Forms.Padding(4)
         Me.repair_info.Name = "repair_info"
         Me.repair_info.Size = New System.Drawing.Size(260, 32)
-        Me.repair_info.TabIndex = dgv4_col_orig_fld
+        Me.repair_info.TabIndex = 10
         Me.repair_info.Text = "Repair mychecksum info file database"
         Me.repair_info.UseVisualStyleBackColor = True
         '
         'repair
         '
-        Me.repair.Location = New System.Drawing.Point(dgv3_col_msg, 164)
+        Me.repair.Location = New System.Drawing.Point(14, 164)
         Me.repair.Margin = New System.Windows.Forms.Padding(4)
         Me.repair.Name = "repair"
         Me.repair.Size = New System.Drawing.Size(260, 32)
@@ -1438,7 +1438,7 @@ Partial Public Class mychecksums
         Me.reloadfromfile.Margin = New System.Windows.Forms.Padding(4)
         Me.reloadfromfile.Name = "reloadfromfile"
         Me.reloadfromfile.Size = New System.Drawing.Size(104, 39)
-        Me.reloadfromfile.TabIndex = dgv3_col_fn
+        Me.reloadfromfile.TabIndex = 15
         Me.reloadfromfile.Text = "Reload File"
         Me.reloadfromfile.UseVisualStyleBackColor = True
         '
@@ -1448,7 +1448,7 @@ Partial Public Class mychecksums
         Me.savetofile.Margin = New System.Windows.Forms.Padding(4)
         Me.savetofile.Name = "savetofile"
         Me.savetofile.Size = New System.Drawing.Size(99, 39)
-        Me.savetofile.TabIndex = dgv3_col_msg
+        Me.savetofile.TabIndex = 14
         Me.savetofile.Text = "Save to File"
         Me.savetofile.UseVisualStyleBackColor = True
         '
@@ -1464,7 +1464,7 @@ Partial Public Class mychecksums
         '
         'savesettings
         '
-        Me.savesettings.Location = New System.Drawing.Point(dgv4_col_orig_fld, 248)
+        Me.savesettings.Location = New System.Drawing.Point(10, 248)
         Me.savesettings.Margin = New System.Windows.Forms.Padding(4)
         Me.savesettings.Name = "savesettings"
         Me.savesettings.Size = New System.Drawing.Size(120, 39)
@@ -1675,7 +1675,7 @@ Partial Public Class mychecksums
         Me.ClientSize = New System.Drawing.Size(949, 446)
         Me.Controls.Add(Me.TabControl1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.Name = file_root
+        Me.Name = "mychecksums"
         Me.Text = "MyChecksums"
         Me.TabControl1.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)

@@ -69,7 +69,7 @@ Partial Public Class mychecksums
     ''' <summary>
     ''' VB array bounds are upper indices, so this holds 1001 entries, 0 through 1000.
     ''' </summary>
-    Dim ext_selected(1000) As String
+    Dim ext_selected(max_ext) As String
     Dim last_ext_selected As Long = 0
 
     Dim load_by_filename_checked_state_last_user As Long = 0
@@ -78,7 +78,7 @@ Partial Public Class mychecksums
     ''' <summary>
     ''' This holds six entries, indices 0 through 5.
     ''' </summary>
-    Dim by_fn_ext_tbl(5) As String
+    Dim by_fn_ext_tbl(max_by_fn_ext_tbl) As String
 
     Dim view_db_save_start_for_prev As String = ""
     Dim view_db_save_start_for_next As String = ""

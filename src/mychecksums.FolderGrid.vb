@@ -126,7 +126,7 @@ Partial Public Class mychecksums
             last_pos = 1 - dl
 
             pos = -1
-            Do While pos <> 0 And last_ffp_tbl <> 10000 And last_md5_tbl <> 10000
+            Do While pos <> 0 And last_ffp_tbl <> max_cs And last_md5_tbl <> max_cs
                 ' read each entry from file - find end of line
                 If dl = 0 Then
                     ' pos = 0 ends the loop after this single pass.
@@ -169,7 +169,7 @@ Partial Public Class mychecksums
                                     End If
                                 Else
                                     last_md5_tbl = j
-                                    If j = 10000 Then
+                                    If j = max_cs Then
                                         add_to_err_list(err_list, "too many checksums encountered in processing")
                                     Else
                                         md5_tbl(j) = cs
@@ -194,7 +194,7 @@ Partial Public Class mychecksums
                                     End If
                                 Else
                                     last_ffp_tbl = j
-                                    If j = 10000 Then
+                                    If j = max_cs Then
                                         add_to_err_list(err_list, "too many checksums encountered processing: " & foundfile)
                                     Else
                                         ffp_tbl(j) = cs
@@ -241,7 +241,7 @@ Partial Public Class mychecksums
                         ' "C:\rec\show1".
                         Dim base_path As String = Mid(DataGridView3.Rows(e.RowIndex).Cells(dgv3_col_fn).Value, 1, pos)
                         If load_by_filename.Checked = True Then
-                            For i As Long = 1 To 5
+                            For i As Long = 1 To max_by_fn_ext_tbl
                                 My.Computer.FileSystem.RenameFile(DataGridView3.Rows(e.RowIndex).Cells(dgv3_col_fn).Value + by_fn_ext_tbl(i), DataGridView3.Rows(e.RowIndex).Cells(1).Value + by_fn_ext_tbl(i))
                             Next i
                             DataGridView3.Rows(e.RowIndex).Cells(dgv3_col_fn).Value = base_path + DataGridView3.Rows(e.RowIndex).Cells(1).Value
@@ -310,7 +310,7 @@ Partial Public Class mychecksums
         End Try
         DataGridView3.Rows(rw).Cells(8).Value = date_fmt
         DataGridView3.Rows(rw).Cells(9).Value = db_fmt
-        DataGridView3.Rows(rw).Cells(dgv4_col_orig_fld).Value = orig_flds
+        DataGridView3.Rows(rw).Cells(10).Value = orig_flds
         DataGridView3.Rows(rw).Cells(11).Value = status
         DataGridView3.Rows(rw).Cells(12).Value = CBool(gen_ck)
         DataGridView3.Rows(rw).Cells(13).Value = extra

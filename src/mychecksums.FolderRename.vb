@@ -296,7 +296,7 @@ Partial Public Class mychecksums
                 End If
                 DataGridView3.Rows.Item(grid3_row).Cells(8).Value = mydate
                 DataGridView3.Rows.Item(grid3_row).Cells(9).Value = notes
-                DataGridView3.Rows.Item(grid3_row).Cells(dgv4_col_orig_fld).Value = folder
+                DataGridView3.Rows.Item(grid3_row).Cells(10).Value = folder
                 DataGridView3.Rows.Item(grid3_row).Cells(11).Value = size
                 DataGridView3.Rows.Item(grid3_row).Cells(12).Value = CBool(uid)
                 DataGridView3.Rows.Item(grid3_row).Cells(13).Value = newfiles

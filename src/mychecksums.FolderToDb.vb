@@ -130,7 +130,7 @@ Partial Public Class mychecksums
                         last_info_tbl += 1
                         ' last_info_tbl keeps counting past 100, but entries above 100 are not
                         ' stored in info_tbl.
-                        If last_info_tbl > 100 Then
+                        If last_info_tbl > max_info Then
                             add_to_err_list(err_list, "too many info files encountered in processing")
                         Else
                             If fld = Mid(foundfile, 1, Len(fld)) Then
@@ -156,9 +156,9 @@ Partial Public Class mychecksums
                             End Select
                         End If
                     Case "load_info_file"
-                        ' Cells(16) holds full paths, each wrapped in ";", so the list must start
+                        ' The discard cell holds full paths, each wrapped in ";", so the list must start
                         ' and end with ";" for a match. -1 and 0 stand for checked and unchecked.
-                        If InStr(DataGridView3.Rows(view_info_file.save_row).Cells(16).Value, ";" & foundfile & ";") > 0 Then
+                        If InStr(DataGridView3.Rows(view_info_file.save_row).Cells(dgv3_col_discard).Value, ";" & foundfile & ";") > 0 Then
                             info_match = -1
                         Else
                             info_match = 0
@@ -246,9 +246,9 @@ Partial Public Class mychecksums
         volume_pk = get_volume(fld, got_new_lines)
         male_fldname_with_no_root = strip_fld_root(fld)
         pos = 1
-        ' Counts the ";" characters in the already-handled list in Cells(16).
+        ' Counts the ";" characters in the already-handled list in Cells(dgv3_col_discard).
         Do While pos <> 0 'see if update has already been made to this folder - would expect no immediate update here but may be changes within files during the update
-            pos = InStr(pos, DataGridView3.Rows(grid3_row).Cells(16).Value, ";")
+            pos = InStr(pos, DataGridView3.Rows(grid3_row).Cells(dgv3_col_discard).Value, ";")
             If pos > 0 Then
                 update_folder_only += 1
                 pos += 1
@@ -266,7 +266,7 @@ Partial Public Class mychecksums
             tot_folders = tot_folders + 1
             DataGridView3.Rows(grid3_row).Cells(8).Value = Format(post_date, date_fmt_combo.Text)
             DataGridView3.Rows(grid3_row).Cells(9).Value = Format(last_info_tbl - update_folder_only, "#")
-            DataGridView3.Rows(grid3_row).Cells(dgv4_col_orig_fld).Value = Format(last_ffp_tbl, "#")
+            DataGridView3.Rows(grid3_row).Cells(10).Value = Format(last_ffp_tbl, "#")
             DataGridView3.Rows(grid3_row).Cells(11).Value = Format(last_md5_tbl, "#")
             DataGridView3.Rows(grid3_row).Cells(12).Value = CBool(mycs_gen)
             DataGridView3.Rows(grid3_row).Cells(13).Value = volume_pk
@@ -342,8 +342,8 @@ Partial Public Class mychecksums
                             End If
                         End If
                     End If
-                    ' Files already listed in Cells(16) are skipped.
-                    If InStr(DataGridView3.Rows(grid3_row).Cells(16).Value, ";" & full_file & ";") > 0 Then
+                    ' Files already listed in Cells(dgv3_col_discard) are skipped.
+                    If InStr(DataGridView3.Rows(grid3_row).Cells(dgv3_col_discard).Value, ";" & full_file & ";") > 0 Then
                     Else
                         dir_info = My.Computer.FileSystem.GetFileInfo(full_file)
                         m_file_mod_date = dir_info.LastWriteTime
@@ -456,7 +456,7 @@ Partial Public Class mychecksums
                         tot_folders = tot_folders + 1
                         DataGridView3.Rows(grid3_row).Cells(8).Value = Format(post_date, date_fmt_combo.Text)
                         DataGridView3.Rows(grid3_row).Cells(9).Value = Format(old_total_files + Val(m_folders.Rows(0).Item(6).ToString), "#")
-                        DataGridView3.Rows(grid3_row).Cells(dgv4_col_orig_fld).Value = Format(appndd_to_ffp + Val(m_folders.Rows(0).Item(5).ToString), "#")
+                        DataGridView3.Rows(grid3_row).Cells(10).Value = Format(appndd_to_ffp + Val(m_folders.Rows(0).Item(5).ToString), "#")
                         DataGridView3.Rows(grid3_row).Cells(11).Value = Format(appndd_to_md5 + Val(m_folders.Rows(0).Item(4).ToString), "#")
                         DataGridView3.Rows(grid3_row).Cells(12).Value = CBool(update_file)
                         DataGridView3.Rows(grid3_row).Cells(13).Value = volume_pk

@@ -297,9 +297,9 @@ Partial Public Class mychecksums
                     ' Info and checksums rows are deleted by id before the folder row. If any step
                     ' throws, the later steps and the grid removal are skipped, and steps already
                     ' done stay deleted.
-                    dai.DeleteIdQuery(DataGridView4.Rows(last_view_db_row).Cells(9).Value)
+                    dai.DeleteIdQuery(DataGridView4.Rows(last_view_db_row).Cells(dgv4_col_id).Value)
 
-                    dac.DeleteByIdQuery(DataGridView4.Rows(last_view_db_row).Cells(9).Value)
+                    dac.DeleteByIdQuery(DataGridView4.Rows(last_view_db_row).Cells(dgv4_col_id).Value)
 
                     da.DeleteFolderQuery(DataGridView4.Rows(last_view_db_row).Cells(0).Value)
                     DataGridView4.Rows.RemoveAt(last_view_db_row)

@@ -178,7 +178,7 @@ Partial Public Class mychecksums
     Private Sub OpenFoldernameOfCurrentRowInWindowsExplorerToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenFoldernameOfCurrentRowInWindowsExplorerToolStripMenuItem1.Click
         Dim fld As String = DataGridView1.CurrentRow.Cells(7).Value
         Dim volume As String = DataGridView1.CurrentRow.Cells(9).Value
-        Dim subfolder As String = DataGridView1.CurrentRow.Cells(dgv4_col_orig_fld).Value
+        Dim subfolder As String = DataGridView1.CurrentRow.Cells(10).Value
         open_volume(fld, volume, subfolder)
 
     End Sub

@@ -283,14 +283,14 @@ Public Class view_info_db
             ' save_row must still point at the same folder in the main grid. Otherwise the change
             ' is refused, because the rows may have shifted.
             If mychecksums.DataGridView3.Rows.Count > save_row Then
-                If mychecksums.DataGridView3.Rows(save_row).Cells(15).Value = save_grid_foldername_full Then
+                If mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_fn).Value = save_grid_foldername_full Then
                     If DataGridView1.Rows(e.RowIndex).Cells(0).Value = True Then
-                        If InStr(1, mychecksums.DataGridView3.Rows(save_row).Cells(16).Value, ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";") = 0 Then
-                            mychecksums.DataGridView3.Rows(save_row).Cells(16).Value = mychecksums.DataGridView3.Rows(save_row).Cells(16).Value & ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";"
+                        If InStr(1, mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value, ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";") = 0 Then
+                            mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value = mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value & ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";"
                         End If
                     Else
                         Try
-                            mychecksums.DataGridView3.Rows(save_row).Cells(16).Value = (Replace(mychecksums.DataGridView3.Rows(save_row).Cells(16).Value, ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";", ""))
+                            mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value = (Replace(mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value, ";" & DataGridView1.Rows(e.RowIndex).Cells(2).Value & ";", ""))
                         Catch ex As Exception
                             'do nothing
                         End Try

@@ -60,7 +60,7 @@ Public Class view_info_file
                     ' Cell 16 of the folder row holds discarded paths each wrapped in semicolons,
                     ' so ";" + path + ";" matches only a whole path, not a longer one containing
                     ' it.
-                    If InStr(mychecksums.DataGridView3.Rows(save_row).Cells(16).Value, ";" & tfn & ";") > 0 Then
+                    If InStr(mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value, ";" & tfn & ";") > 0 Then
                         row_discard = True
                     Else
                         row_discard = False
@@ -71,7 +71,7 @@ Public Class view_info_file
                 End If
                 tfn = save_grid_foldername_full & "_mychecksums.txt"
                 If My.Computer.FileSystem.FileExists(tfn) Then
-                    If InStr(mychecksums.DataGridView3.Rows(save_row).Cells(16).Value, ";" & tfn & ";") > 0 Then
+                    If InStr(mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value, ";" & tfn & ";") > 0 Then
                         row_discard = True
                     Else
                         row_discard = False
@@ -82,7 +82,7 @@ Public Class view_info_file
                 Else
                     tfn = mychecksums.work_folder & "\" & "generated_files" & "\" & save_grid_foldername & "_mychecksums.txt"
                     If My.Computer.FileSystem.FileExists(tfn) Then
-                        If InStr(mychecksums.DataGridView3.Rows(save_row).Cells(16).Value, ";" & tfn & ";") > 0 Then
+                        If InStr(mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value, ";" & tfn & ";") > 0 Then
                             row_discard = True
                         Else
                             row_discard = False
@@ -195,15 +195,15 @@ Public Class view_info_file
             ' still exist and cell 15 must still name the same folder before its discard list is
             ' edited.
             If mychecksums.DataGridView3.Rows.Count > save_row Then
-                If (mychecksums.DataGridView3.Rows(save_row).Cells(15).Value = save_grid_foldername_full) Then
+                If (mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_fn).Value = save_grid_foldername_full) Then
                     If (DataGridView1.Rows(e.RowIndex).Cells(0).Value = True) Then
                         ' Appending ";path;" gives entries like ";a;;b;", and each stays removable
                         ' on its own by the Replace below.
-                        mychecksums.DataGridView3.Rows(save_row).Cells(16).Value = mychecksums.DataGridView3.Rows(save_row).Cells(16).Value + ";" + _
+                        mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value = mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value + ";" + _
                                 DataGridView1.Rows(e.RowIndex).Cells(2).Value + ";"
                     Else
                         Try
-                            mychecksums.DataGridView3.Rows(save_row).Cells(16).Value = Replace(mychecksums.DataGridView3.Rows(save_row).Cells(16).Value, ";" + _
+                            mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value = Replace(mychecksums.DataGridView3.Rows(save_row).Cells(mychecksums.dgv3_col_discard).Value, ";" + _
                                                                                                DataGridView1.Rows(e.RowIndex).Cells(2).Value + ";", "")
                         Catch ex As Exception
 
