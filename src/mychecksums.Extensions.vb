@@ -252,7 +252,7 @@ Partial Public Class mychecksums
             End If
             a = CType(mc_info_datatable.Rows(i).Item(3), Byte())
             For j = 0 To a.Length - 1
-                get_db_info_file = get_db_info_file & Chr(CInt(a(j).ToString))
+                get_db_info_file = get_db_info_file & Chr(a(j))
             Next
         Next
     End Function

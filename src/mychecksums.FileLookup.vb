@@ -32,10 +32,10 @@ Partial Public Class mychecksums
         'used an existing table adapter called checksums_with
         'create dataadapter named checksums_with_folderTableAdapter to do the lookup
 
-        Dim checksums_with_folderDataTable1 As DataTable
-        Dim c As MyChecksumsDataSet1TableAdapters.checksums_with_folderTableAdapter
+        Dim lb_datatable As DataTable
+        Dim checksums_with_folderTableAdapter1 As MyChecksumsDataSet1TableAdapters.checksums_with_folderTableAdapter
 
-        Dim checksumsfilename As String
+        Dim file_txt As String
         Dim checksums_for_folderTableAdapter1 As MyChecksumsDataSet1TableAdapters.checksums_for_folderTableAdapter
         Dim reverse_lookup_group As String
         Dim fullfilename As String
@@ -43,24 +43,24 @@ Partial Public Class mychecksums
         Dim reverse_lookup_last_group As String
         Dim reverse_lookup_last_lb_tbl As Long
         Dim cur_row As Long
-        Dim dgv1_row As Integer
-        Dim asp_checksum As String
-        Dim asp_path As String
-        Dim asp_status As String
-        Dim asp_warning_col As Integer
-        Dim asp_last_end As Integer
+        Dim xrow As Integer
+        Dim checksum As String
+        Dim fn As String
+        Dim type As String
+        Dim xcol As Integer
+        Dim last_pos As Integer
         Dim reverse_lookup_lb_tbl() As String 'tables (folders) found in the rows of the current group
         Dim reverse_lookup_m_type() As Long
         Dim reverse_lookup_s_type() As Long
         Dim size_of_arrays As Long
         Dim j As Integer
-        Dim start_marker_length As Integer
-        Dim reverse_lookup_row_cntr As Integer
-        Dim asp_out As String
-        Dim vbCrLfOrLf As String
+        Dim dl As Integer
+        Dim pos As Integer
+        Dim line As String
+        Dim delim As String
         Try
             Me.Cursor = Cursors.WaitCursor
-            c = New MyChecksumsDataSet1TableAdapters.checksums_with_folderTableAdapter
+            checksums_with_folderTableAdapter1 = New MyChecksumsDataSet1TableAdapters.checksums_with_folderTableAdapter
             checksums_for_folderTableAdapter1 = New MyChecksumsDataSet1TableAdapters.checksums_for_folderTableAdapter
             cnt_s_given = 0
             cnt_s_matched = 0
@@ -72,11 +72,11 @@ Partial Public Class mychecksums
             cnt_m_unmatched = 0
             cnt_m_missing = 0
             cnt_m_dup = 0
-            asp_checksum = ""
-            asp_path = ""
-            asp_status = ""
-            reverse_lookup_row_cntr = -1
-            asp_last_end = -1
+            checksum = ""
+            fn = ""
+            type = ""
+            pos = -1
+            last_pos = -1
             ' ReDim takes the upper bound, so each array has 1001 slots (0 to 1000).
             size_of_arrays = 1000
             ReDim reverse_lookup_lb_tbl(size_of_arrays)
@@ -94,11 +94,11 @@ Partial Public Class mychecksums
                 ' and missing, so the grid must already have both rows. Colours are reset here
                 ' because the code below only ever sets them.
                 DataGridView1.Rows.Clear()  ''clear old values in the behind the scenesdatagridview before starting
-                For dgv1_row = 0 To 1
-                    For asp_warning_col = 1 To 3
-                        DataGridView2.Rows(dgv1_row).Cells(asp_warning_col).Style.BackColor = Color.Empty
-                    Next asp_warning_col
-                Next dgv1_row
+                For xrow = 0 To 1
+                    For xcol = 1 To 3
+                        DataGridView2.Rows(xrow).Cells(xcol).Style.BackColor = Color.Empty
+                    Next xcol
+                Next xrow
                 last_db = "lb"
                 'open each listbox filename
                 For cur_row = 0 To ListBox2.Items.Count - 1
@@ -114,7 +114,7 @@ Partial Public Class mychecksums
                         'first we look up rows for checksums orginally not in the checksums table (from the last checksum file read)
                         If reverse_lookup_last_group <> "" Then
                             'when group changes we need to add any checksums not on disk that were in checksums on disk
-                            add_reverse_lookup_rows(checksums_for_folderTableAdapter1, checksums_with_folderDataTable1, reverse_lookup_lb_tbl, reverse_lookup_m_type, reverse_lookup_s_type, reverse_lookup_last_lb_tbl, CLng(reverse_lookup_group_start_row.ToString), reverse_lookup_last_group, reverse_lookup_group)
+                            add_reverse_lookup_rows(checksums_for_folderTableAdapter1, lb_datatable, reverse_lookup_lb_tbl, reverse_lookup_m_type, reverse_lookup_s_type, reverse_lookup_last_lb_tbl, reverse_lookup_group_start_row, reverse_lookup_last_group, reverse_lookup_group)
 
                             'find the last DB group end row in this text file so can always assume later that everything after is ok
 
@@ -136,64 +136,64 @@ Partial Public Class mychecksums
                         ' A file that cannot be read stops the whole lookup. Rows already added
                         ' stay, and the summary is not updated. The cursor is reset here because
                         ' Exit Sub skips the reset at the end.
-                        checksumsfilename = My.Computer.FileSystem.ReadAllText(fullfilename)
+                        file_txt = My.Computer.FileSystem.ReadAllText(fullfilename)
                     Catch read_ex As Exception
                         MsgBox("lookup aborted - could not read file listed in listbox: " & fullfilename)
                         Me.Cursor = Cursors.Default
                         Exit Sub
                     End Try
                     'find which line break the file uses: vbcrlf, then vbcr, then vblf
-                    vbCrLfOrLf = vbCrLf
+                    delim = vbCrLf
                     ' CrLf must be tested before Cr and Lf because a CrLf file contains both.
                     ' Splitting it on Cr alone would leave an Lf at the start of each line, which
                     ' LTrim does not remove. Only the first kind found is used for the whole file.
-                    reverse_lookup_row_cntr = InStr(1, checksumsfilename, vbCrLfOrLf)
-                    If reverse_lookup_row_cntr = 0 Then
-                        vbCrLfOrLf = vbCr
-                        reverse_lookup_row_cntr = InStr(1, checksumsfilename, vbCrLfOrLf)
-                        If reverse_lookup_row_cntr = 0 Then
-                            vbCrLfOrLf = vbLf
-                            reverse_lookup_row_cntr = InStr(1, checksumsfilename, vbCrLfOrLf)
-                            If reverse_lookup_row_cntr = 0 Then
-                                vbCrLfOrLf = ""
+                    pos = InStr(1, file_txt, delim)
+                    If pos = 0 Then
+                        delim = vbCr
+                        pos = InStr(1, file_txt, delim)
+                        If pos = 0 Then
+                            delim = vbLf
+                            pos = InStr(1, file_txt, delim)
+                            If pos = 0 Then
+                                delim = ""
                             End If
                         End If
                     End If
                     ' For an empty file no lines are looked up, but the group markers still apply.
-                    If Len(checksumsfilename) > 0 Then
-                        start_marker_length = Len(vbCrLfOrLf)
-                        asp_last_end = 1 - start_marker_length
+                    If Len(file_txt) > 0 Then
+                        dl = Len(delim)
+                        last_pos = 1 - dl
                         ' Any non-zero value lets the loop run once. After that the counter holds
                         ' the position of the break just found, and 0 ends the loop.
-                        reverse_lookup_row_cntr = -1
-                        Do While reverse_lookup_row_cntr <> 0 'loop through file and lookup up records in the fingerprint checksum.  continue until all records in checksums are processed.
+                        pos = -1
+                        Do While pos <> 0 'loop through file and lookup up records in the fingerprint checksum.  continue until all records in checksums are processed.
                             ' With no break found, the whole text is one line, and setting the
                             ' counter to 0 ends the loop after this pass.
-                            If start_marker_length = 0 Then
-                                reverse_lookup_row_cntr = 0
-                                asp_out = checksumsfilename
+                            If dl = 0 Then
+                                pos = 0
+                                line = file_txt
                             Else
 
                                 ' Each line starts one past the previous break, so the first
-                                ' search starts at 1 because asp_last_end begins at 1 minus the
+                                ' search starts at 1 because last_pos begins at 1 minus the
                                 ' break length. Example for "ab" CrLf "cd": the break is at 3, so
                                 ' the first line is Mid(text, 1, 3 - (-1) - 2) = "ab", then
-                                ' asp_last_end = 3.
-                                reverse_lookup_row_cntr = InStr(asp_last_end + start_marker_length, checksumsfilename, vbCrLfOrLf) 'vbcrlf
-                                If reverse_lookup_row_cntr > 0 Then
-                                    asp_out = RTrim(LTrim(Mid(checksumsfilename, asp_last_end + start_marker_length, reverse_lookup_row_cntr - asp_last_end - start_marker_length)))
-                                    asp_last_end = reverse_lookup_row_cntr
+                                ' last_pos = 3.
+                                pos = InStr(last_pos + dl, file_txt, delim) 'vbcrlf
+                                If pos > 0 Then
+                                    line = RTrim(LTrim(Mid(file_txt, last_pos + dl, pos - last_pos - dl)))
+                                    last_pos = pos
                                 Else
                                     ' Last line after the final break; for "ab" CrLf "cd" this is
                                     ' Mid(text, 5, 6 - 3 - 1) = "cd". A trailing break leaves an
                                     ' empty piece, which is skipped below.
-                                    asp_out = RTrim(LTrim(Mid(checksumsfilename, asp_last_end + start_marker_length, Len(checksumsfilename) - asp_last_end - (start_marker_length - 1))))
+                                    line = RTrim(LTrim(Mid(file_txt, last_pos + dl, Len(file_txt) - last_pos - (dl - 1))))
                                 End If
                             End If
-                            If asp_out > "" Then
-                                parse_line(asp_out, asp_checksum, asp_path, asp_status)
-                                If asp_checksum > "" Then
-                                    process_checksum(asp_checksum, asp_path, asp_status, c, checksums_with_folderDataTable1, reverse_lookup_group_start_row)
+                            If line > "" Then
+                                parse_line(line, checksum, fn, type)
+                                If checksum > "" Then
+                                    process_checksum(checksum, fn, type, checksums_with_folderTableAdapter1, lb_datatable, reverse_lookup_group_start_row)
                                 End If
                             End If
                         Loop
@@ -203,7 +203,7 @@ Partial Public Class mychecksums
                 reverse_lookup_group = ""
                 ' Flushes the last group; without this the last file's missing entries and its
                 ' "end of" row would not appear.
-                add_reverse_lookup_rows(checksums_for_folderTableAdapter1, checksums_with_folderDataTable1, reverse_lookup_lb_tbl, reverse_lookup_m_type, reverse_lookup_s_type, reverse_lookup_last_lb_tbl, reverse_lookup_group_start_row, reverse_lookup_last_group, reverse_lookup_group)
+                add_reverse_lookup_rows(checksums_for_folderTableAdapter1, lb_datatable, reverse_lookup_lb_tbl, reverse_lookup_m_type, reverse_lookup_s_type, reverse_lookup_last_lb_tbl, reverse_lookup_group_start_row, reverse_lookup_last_group, reverse_lookup_group)
             Else
                 MsgBox("listbox did not contain any files to lookup")
             End If

@@ -29,8 +29,7 @@ Partial Public Class mychecksums
 
         load_settings()
         For Each item As String In My.Application.CommandLineArgs
-            Dim tst1 = item
-            Select Case tst1
+            Select Case item
                 Case "-batch"
                     cmdline_batch = -1
                 Case "-debug"
@@ -41,8 +40,6 @@ Partial Public Class mychecksums
                     ignore_position_mode = -1
             End Select
         Next
-
-        Dim MyDomain As AppDomain = AppDomain.CurrentDomain
 
         If in_debug_mode = True Then
             work_folder = IO.Path.GetFullPath("c:\Users\devuser\Documents\mychecksums")
@@ -58,7 +55,7 @@ Partial Public Class mychecksums
 
         ' This makes |DataDirectory| in connection strings resolve to the work folder. It must run
         ' before any table adapter opens its connection.
-        MyDomain.SetData("DataDirectory", work_folder & "\")
+        AppDomain.CurrentDomain.SetData("DataDirectory", work_folder & "\")
 
         ' Index 0 is left unused.
         by_fn_ext_tbl(1) = ".ffp"
@@ -154,30 +151,30 @@ Partial Public Class mychecksums
         End If
     End Sub
 
-    Private Sub lookup_from_clipboard_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lookup_from_clipboard.Click
-        Dim tmp_dt As DataTable
+    Private Sub lookup_from_clipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lookup_from_clipboard.Click
+        Dim lb_datatable As DataTable
         Dim checksum As String
-        Dim chk_ta As MyChecksumsDataSet1TableAdapters.checksums_with_folderTableAdapter
-        Dim chk_ta_for_folder As MyChecksumsDataSet1TableAdapters.checksums_for_folderTableAdapter
+        Dim checksums_with_folderTableAdapter1 As MyChecksumsDataSet1TableAdapters.checksums_with_folderTableAdapter
+        Dim checksums_for_folderTableAdapter1 As MyChecksumsDataSet1TableAdapters.checksums_for_folderTableAdapter
         Dim fn As String
         Dim type As String
         Dim cb_data As IDataObject
         Dim xrow, xcol As Integer
-        Dim ipos, jpos As Long
-        Dim file_array() As String
-        Dim folder_array() As Long
-        Dim folder_processed_array() As Long
-        Dim cnt_folder As Long = 1000
-        Dim ptr_file_array As Long
+        Dim ipos, match As Long
+        Dim lb_tbl() As String
+        Dim lb_type_m() As Long
+        Dim lb_type_s() As Long
+        Dim size_of_arrays As Long = 1000
+        Dim last_lb_tbl As Long
         Dim kpos As Integer
-        Dim i_str, j_str, xchar As String
-        Dim j_pos, j_chars As Integer
-        Dim bdata_type As String
+        Dim clip_txt, delim, line As String
+        Dim j_pos, dl As Integer
+        Dim cs_type As String
 
         Try
             Cursor = Cursors.WaitCursor
-            chk_ta = New MyChecksumsDataSet1TableAdapters.checksums_with_folderTableAdapter
-            chk_ta_for_folder = New MyChecksumsDataSet1TableAdapters.checksums_for_folderTableAdapter
+            checksums_with_folderTableAdapter1 = New MyChecksumsDataSet1TableAdapters.checksums_with_folderTableAdapter
+            checksums_for_folderTableAdapter1 = New MyChecksumsDataSet1TableAdapters.checksums_for_folderTableAdapter
             cb_data = System.Windows.Forms.Clipboard.GetDataObject()
             err_cnt = 0
             cnt_s_given = 0
@@ -198,16 +195,16 @@ Partial Public Class mychecksums
 
             ' This room holds 1001 distinct folders (0 to 1000). A further folder indexes past the
             ' end and is caught by the outer handler as a general error.
-            ReDim file_array(0 To cnt_folder)
-            ReDim folder_array(0 To cnt_folder)
-            ReDim folder_processed_array(0 To cnt_folder)
-            ptr_file_array = -1
+            ReDim lb_tbl(0 To size_of_arrays)
+            ReDim lb_type_m(0 To size_of_arrays)
+            ReDim lb_type_s(0 To size_of_arrays)
+            last_lb_tbl = -1
 
             ' For non-text clipboard data, the counts below are still written, all empty.
             If cb_data IsNot Nothing AndAlso cb_data.GetDataPresent(DataFormats.Text) Then
-                i_str = cb_data.GetData(DataFormats.Text)
+                clip_txt = cb_data.GetData(DataFormats.Text)
                 ' Every occurrence of "Checksums " is removed, not only a leading one.
-                i_str = Replace(i_str, "Checksums ", "")
+                clip_txt = Replace(clip_txt, "Checksums ", "")
                 DataGridView1.Rows.Clear()
                 For xrow = 0 To 1
                     For xcol = 1 To 3
@@ -217,90 +214,90 @@ Partial Public Class mychecksums
                     Next
                 Next
                 last_db = "lb"
-                j_str = vbCrLf
+                delim = vbCrLf
                 ' The separator is tried as CRLF first, then CR, then LF. Splitting CRLF text on
                 ' CR alone would leave an LF at the start of each line, and LTrim removes spaces
                 ' only.
-                ipos = InStr(1, i_str, j_str)
+                ipos = InStr(1, clip_txt, delim)
                 If ipos = 0 Then
-                    j_str = vbCr
-                    ipos = InStr(1, i_str, j_str)
+                    delim = vbCr
+                    ipos = InStr(1, clip_txt, delim)
                     If ipos = 0 Then
-                        j_str = vbLf
-                        ipos = InStr(1, i_str, j_str)
+                        delim = vbLf
+                        ipos = InStr(1, clip_txt, delim)
                         If ipos = 0 Then
-                            j_str = ""
+                            delim = ""
                         End If
                     End If
                 End If
-                If Len(i_str) > 0 Then
-                    j_chars = Len(j_str)
-                    ' This makes the first search start at position 1, since kpos + j_chars = 1.
+                If Len(clip_txt) > 0 Then
+                    dl = Len(delim)
+                    ' This makes the first search start at position 1, since kpos + dl = 1.
                     ' With CRLF, kpos starts at -1.
-                    kpos = 1 - j_chars
+                    kpos = 1 - dl
                     ipos = -1
                     Do While ipos <> 0
                         ' With no separator found, the whole text is one line and the loop runs
                         ' once.
-                        If j_chars = 0 Then
+                        If dl = 0 Then
                             ipos = 0
-                            xchar = i_str
+                            line = clip_txt
                         Else
-                            ipos = InStr(kpos + j_chars, i_str, j_str)
+                            ipos = InStr(kpos + dl, clip_txt, delim)
                             If ipos > 0 Then
                                 ' For "ab" CRLF "cd" this takes Mid(s, 1, 3 + 1 - 2) = "ab", and
                                 ' kpos then points at the separator just found.
-                                xchar = RTrim(LTrim(Mid(i_str, kpos + j_chars, ipos - kpos - j_chars)))
+                                line = RTrim(LTrim(Mid(clip_txt, kpos + dl, ipos - kpos - dl)))
                                 kpos = ipos
                             Else
                                 ' The text after the last separator is the final line. Continuing
                                 ' the example, Mid(s, 5, 6 - 3 - 1) = "cd". This branch leaves
                                 ' ipos at 0, so the loop ends.
-                                xchar = RTrim(LTrim(Mid(i_str, kpos + j_chars, Len(i_str) - kpos - (j_chars - 1))))
+                                line = RTrim(LTrim(Mid(clip_txt, kpos + dl, Len(clip_txt) - kpos - (dl - 1))))
                             End If
                         End If
                         ' Blank and whitespace-only lines are skipped.
-                        If xchar > "" Then
-                            parse_line(xchar, checksum, fn, type)
+                        If line > "" Then
+                            parse_line(line, checksum, fn, type)
                             If checksum > "" Then
-                                ' tmp_dt goes in ByVal, so process_checksum fills its own copy and
-                                ' tmp_dt here stays unset.
-                                process_checksum(checksum, fn, type, chk_ta, tmp_dt, 0)
+                                ' lb_datatable goes in ByVal, so process_checksum fills its own copy and
+                                ' lb_datatable here stays unset.
+                                process_checksum(checksum, fn, type, checksums_with_folderTableAdapter1, lb_datatable, 0)
                             End If
                         End If
                     Loop
                 End If
                 ' This builds one entry per distinct folder (cell 7) from the matched rows.
-                ' folder_array marks folders that had an "m" row, and folder_processed_array marks
+                ' lb_type_m marks folders that had an "m" row, and lb_type_s marks
                 ' folders with any other kind.
                 For xrow = 0 To DataGridView1.Rows.Count - 1
                     If DataGridView1.Rows(xrow).Cells(7).Value > "" Then
-                        If ptr_file_array = -1 Then
-                            ptr_file_array = ptr_file_array + 1
-                            file_array(ptr_file_array) = DataGridView1.Rows(xrow).Cells(7).Value
-                            If DataGridView1.Rows(xrow).Cells(2).Value = "m" Then folder_array(0) = -1 Else folder_processed_array(0) = -1
+                        If last_lb_tbl = -1 Then
+                            last_lb_tbl = last_lb_tbl + 1
+                            lb_tbl(last_lb_tbl) = DataGridView1.Rows(xrow).Cells(7).Value
+                            If DataGridView1.Rows(xrow).Cells(2).Value = "m" Then lb_type_m(0) = -1 Else lb_type_s(0) = -1
                         Else
-                            jpos = 0
-                            For kpos = 0 To ptr_file_array
-                                If file_array(kpos) = DataGridView1.Rows(xrow).Cells(7).Value Then
-                                    bdata_type = DataGridView1.Rows(xrow).Cells(2).Value
-                                    If bdata_type = "m" Then
-                                        folder_array(kpos) = -1
+                            match = 0
+                            For kpos = 0 To last_lb_tbl
+                                If lb_tbl(kpos) = DataGridView1.Rows(xrow).Cells(7).Value Then
+                                    cs_type = DataGridView1.Rows(xrow).Cells(2).Value
+                                    If cs_type = "m" Then
+                                        lb_type_m(kpos) = -1
                                     Else
-                                        folder_processed_array(kpos) = -1
+                                        lb_type_s(kpos) = -1
                                     End If
-                                    jpos = -1
+                                    match = -1
                                     Exit For
                                 End If
                             Next
-                            If jpos = 0 Then
-                                ptr_file_array = ptr_file_array + 1
-                                file_array(ptr_file_array) = DataGridView1.Rows(xrow).Cells(7).Value
-                                bdata_type = DataGridView1.Rows(xrow).Cells(2).Value
-                                If bdata_type = "m" Then
-                                    folder_array(ptr_file_array) = -1
+                            If match = 0 Then
+                                last_lb_tbl = last_lb_tbl + 1
+                                lb_tbl(last_lb_tbl) = DataGridView1.Rows(xrow).Cells(7).Value
+                                cs_type = DataGridView1.Rows(xrow).Cells(2).Value
+                                If cs_type = "m" Then
+                                    lb_type_m(last_lb_tbl) = -1
                                 Else
-                                    folder_processed_array(ptr_file_array) = -1
+                                    lb_type_s(last_lb_tbl) = -1
                                 End If
                             End If
                         End If
@@ -309,43 +306,43 @@ Partial Public Class mychecksums
                 ' Every catalogue entry of each listed folder that is not already in the grid is
                 ' added as missing (pink). Only kinds the pasted list had for that folder are
                 ' added.
-                For xrow = 0 To ptr_file_array
+                For xrow = 0 To last_lb_tbl
                     ' A failed folder lookup is ignored so the remaining folders are still
                     ' checked.
                     Try
-                        tmp_dt = chk_ta_for_folder.GetData(file_array(xrow))
-                        If tmp_dt.Rows.Count > 0 Then
-                            For xcol = 0 To tmp_dt.Rows.Count - 1
+                        lb_datatable = checksums_for_folderTableAdapter1.GetData(lb_tbl(xrow))
+                        If lb_datatable.Rows.Count > 0 Then
+                            For xcol = 0 To lb_datatable.Rows.Count - 1
 
-                                jpos = 0
+                                match = 0
                                 For j_pos = 0 To DataGridView1.Rows.Count - 1
                                     ' Cell 0 holds the given checksum. A catalogue entry whose
                                     ' checksum was pasted is therefore not counted as missing.
-                                    If DataGridView1.Rows(j_pos).Cells(0).Value = tmp_dt.Rows(xcol).Item(0).ToString Then
-                                        jpos = -1
+                                    If DataGridView1.Rows(j_pos).Cells(0).Value = lb_datatable.Rows(xcol).Item(0).ToString Then
+                                        match = -1
                                         Exit For                     ' Exit the For Loop
                                     End If
                                 Next
-                                If jpos = 0 Then
-                                    bdata_type = tmp_dt.Rows(xcol).Item(2).ToString
-                                    If bdata_type = "m" Then
-                                        If folder_array(xrow) = -1 Then
+                                If match = 0 Then
+                                    cs_type = lb_datatable.Rows(xcol).Item(2).ToString
+                                    If cs_type = "m" Then
+                                        If lb_type_m(xrow) = -1 Then
                                         Else
-                                            jpos = -1
+                                            match = -1
                                         End If
                                     Else
-                                        If folder_processed_array(xrow) = -1 Then
+                                        If lb_type_s(xrow) = -1 Then
                                         Else
-                                            jpos = -1
+                                            match = -1
                                         End If
                                     End If
-                                    If jpos = 0 Then
+                                    If match = 0 Then
                                         ' Missing rows leave the given checksum, name and type
-                                        ' blank, and take the folder from file_array.
-                                        DataGridView1.Rows.Add("", "", "", tmp_dt.Rows(xcol).Item(0).ToString, tmp_dt.Rows(xcol).Item(1).ToString, tmp_dt.Rows(xcol).Item(2).ToString, CBool(tmp_dt.Rows(xcol).Item(3)), file_array(xrow), Format(CDate(tmp_dt.Rows(xcol).Item(4).ToString), date_fmt_combo.Text), tmp_dt.Rows(xcol).Item(5).ToString, tmp_dt.Rows(xcol).Item(6).ToString)
+                                        ' blank, and take the folder from lb_tbl.
+                                        DataGridView1.Rows.Add("", "", "", lb_datatable.Rows(xcol).Item(0).ToString, lb_datatable.Rows(xcol).Item(1).ToString, lb_datatable.Rows(xcol).Item(2).ToString, CBool(lb_datatable.Rows(xcol).Item(3)), lb_tbl(xrow), Format(CDate(lb_datatable.Rows(xcol).Item(4).ToString), date_fmt_combo.Text), lb_datatable.Rows(xcol).Item(5).ToString, lb_datatable.Rows(xcol).Item(6).ToString)
                                         DataGridView1.Rows(DataGridView1.RowCount - 1).Cells(3).Style.BackColor = Color.Pink
-                                        bdata_type = tmp_dt.Rows(xcol).Item(2).ToString
-                                        If bdata_type = "m" Then
+                                        cs_type = lb_datatable.Rows(xcol).Item(2).ToString
+                                        If cs_type = "m" Then
                                             cnt_m_missing = cnt_m_missing + 1
                                         Else
                                             cnt_s_missing = cnt_s_missing + 1
@@ -487,7 +484,6 @@ Partial Public Class mychecksums
                                      ByVal lb_datatable As System.Data.DataTable, ByVal start_row As Long) As Long
         Dim ipos As Long = 0
         Dim jpos As Long
-        Dim type_folder As String
 
         If DataGridView1.Rows.Count > 0 Then
             For jpos = start_row To DataGridView1.Rows.Count - 1
@@ -499,8 +495,7 @@ Partial Public Class mychecksums
         End If
         If ipos = 0 Then
             ' ------ count totals
-            type_folder = type
-            If type_folder = "m" Then
+            If type = "m" Then
                 cnt_m_given = cnt_m_given + 1
             Else
                 cnt_s_given = cnt_s_given + 1
@@ -510,8 +505,7 @@ Partial Public Class mychecksums
                 If lb_datatable.Rows.Count > 0 Then
                     For jpos = 0 To lb_datatable.Rows.Count - 1
                         DataGridView1.Rows.Add(checksum, fn, type, lb_datatable.Rows(jpos).Item(0).ToString, lb_datatable.Rows(jpos).Item(1).ToString, lb_datatable.Rows(jpos).Item(2).ToString, CBool(lb_datatable.Rows(jpos).Item(3)), lb_datatable.Rows(jpos).Item(4).ToString, Format(CDate(lb_datatable.Rows(jpos).Item(5).ToString), date_fmt_combo.Text), lb_datatable.Rows(jpos).Item(7).ToString, lb_datatable.Rows(jpos).Item(8).ToString)
-                        type_folder = type
-                        If type_folder = "m" Then
+                        If type = "m" Then
                             cnt_m_matched = cnt_m_matched + 1
                         Else
                             cnt_s_matched = cnt_s_matched + 1
@@ -520,8 +514,7 @@ Partial Public Class mychecksums
                         ' counted as duplicates. Three hits add 3 to matched and 2 to dup.
                         If jpos > 0 Then
                             DataGridView1.Rows(DataGridView1.RowCount - 1).Cells(3).Style.BackColor = Color.PaleTurquoise
-                            type_folder = type
-                            If type_folder = "m" Then
+                            If type = "m" Then
                                 cnt_m_dup = cnt_m_dup + 1
                             Else
                                 cnt_s_dup = cnt_s_dup + 1
@@ -529,8 +522,7 @@ Partial Public Class mychecksums
                         End If
                     Next
                 Else
-                    type_folder = type
-                    If type_folder = "m" Then
+                    If type = "m" Then
                         cnt_m_unmatched = cnt_m_unmatched + 1
                     Else
                         cnt_s_unmatched = cnt_s_unmatched + 1
