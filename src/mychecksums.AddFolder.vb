@@ -26,14 +26,14 @@ Partial Public Class mychecksums
         Dim gen_in_other_fld As Long
 
         Dim fld_root As String
-        Dim fld_root_cs As String
-        Dim gen_at_db As String
-        Dim gen_by_db As String
-        Dim mc_v_db As String
+        Dim md5tot As String
+        Dim add_date As String
+        Dim infotot As String
+        Dim ffptot As String
 
-        Dim load_db As Long
+        Dim gen_ck As Long
 
-        Dim fld_orig_db As String
+        Dim volume As String
 
 
         Const sys_vol As String = "System Volume Information"
@@ -223,24 +223,24 @@ Partial Public Class mychecksums
 
                     fld_root = strip_fld_root(fld)
 
-                    gen_at_db = "" : gen_by_db = "" : mc_v_db = "" : fld_root_cs = "" : fld_orig_db = ""
-                    load_db = 0
+                    add_date = "" : infotot = "" : ffptot = "" : md5tot = "" : volume = ""
+                    gen_ck = 0
 
                     Try
-                        ' Only the first matching row is used. Columns by index: 2 generated-at, 3
-                        ' load flag, 4 cs, 5 version, 6 generated-by, 7 original folder. If CDate
+                        ' Only the first matching row is used. Columns by index: 2 add_date, 3
+                        ' generated, 4 md5tot, 5 ffptot, 6 infotot, 7 volume. If CDate
                         ' throws, the values after it stay empty.
-                        Dim dt_gth As DataTable = ta_folders.GetDataForFolderName(fld_root)
-                        If dt_gth.Rows.Count > 0 Then
-                            gen_at_db = Format(CDate(dt_gth.Rows(0)(2).ToString), date_fmt_combo.Text)
-                            gen_by_db = dt_gth.Rows(0)(6).ToString
-                            mc_v_db = dt_gth.Rows(0)(5).ToString
-                            fld_root_cs = dt_gth.Rows(0)(4).ToString
-                            fld_orig_db = dt_gth.Rows(0)(7).ToString
+                        Dim dt_folder As DataTable = ta_folders.GetDataForFolderName(fld_root)
+                        If dt_folder.Rows.Count > 0 Then
+                            add_date = Format(CDate(dt_folder.Rows(0)(2).ToString), date_fmt_combo.Text)
+                            infotot = dt_folder.Rows(0)(6).ToString
+                            ffptot = dt_folder.Rows(0)(5).ToString
+                            md5tot = dt_folder.Rows(0)(4).ToString
+                            volume = dt_folder.Rows(0)(7).ToString
 
                             ' A Boolean column gives "True" from ToString. -1 is VB's True value.
-                            If dt_gth.Rows(0)(3).ToString = "True" Then _
-                                load_db = -1
+                            If dt_folder.Rows(0)(3).ToString = "True" Then _
+                                gen_ck = -1
                             tot_folders_db = tot_folders_db + 1
                         End If
                     Catch ex As Exception
@@ -262,8 +262,8 @@ Partial Public Class mychecksums
                         ' zero counts show as blank cells.
                         .Add(True, strip_fld_root(fld), Format(fld_date_to_use, date_fmt_combo.Text), _
                             Format(last_info_tbl, "#"), Format(file_cnt, "#"), Format(last_ffp_tbl, "#"), _
-                            Format(last_md5_tbl, "#"), CBool(mycs_gen), gen_at_db, gen_by_db, _
-                            mc_v_db, fld_root_cs, CBool(load_db), fld_orig_db, _
+                            Format(last_md5_tbl, "#"), CBool(mycs_gen), add_date, infotot, _
+                            ffptot, md5tot, CBool(gen_ck), volume, _
                               err_msg, fld)
 
                         tot_folders = tot_folders + 1

@@ -102,29 +102,29 @@ Partial Public Class mychecksums
 
                                     ' A folder whose files gave no ffp or md5 checksum gets no row.
                                     If last_ffp_tbl > 0 Or last_md5_tbl > 0 Then 'finish writing out last saved folder processed
-                                        Dim fld_computer_tmp As String = ""
-                                        Dim fld_user_tmp As String = ""
-                                        Dim fld_date_created_tmp As String = ""
-                                        Dim fld_date_modified_tmp As String = ""
-                                        Dim fld_id_tmp As String = ""
-                                        Dim fld_for_red_bk As Long = 0
+                                        Dim ffptot_tmp As String = ""
+                                        Dim infotot_tmp As String = ""
+                                        Dim add_date_tmp As String = ""
+                                        Dim volume_tmp As String = ""
+                                        Dim md5tot_tmp As String = ""
+                                        Dim gen_ck_tmp As Long = 0
                                         ' A folder row that can't be read is noted in msg,
                                         ' and the folder still gets its grid row.
                                         Try
                                             drs_folders_tmp = tad.GetDataForFolderName(strip_fld_root(cur_folder))
                                             If drs_folders_tmp.Rows.Count > 0 Then
-                                                ' Folder row columns: 2 created, 3 flag, 4 id, 5
-                                                ' computer, 6 user, 7 modified. A missing row
+                                                ' Folder row columns: 2 add_date, 3 generated, 4 md5tot, 5
+                                                ' ffptot, 6 infotot, 7 volume. A missing row
                                                 ' leaves these blank.
-                                                fld_date_created_tmp = Format(CDate(drs_folders_tmp.Rows(0).Item(2).ToString), date_fmt_combo.Text)
-                                                fld_user_tmp = drs_folders_tmp.Rows(0).Item(6).ToString
-                                                fld_computer_tmp = drs_folders_tmp.Rows(0).Item(5).ToString
-                                                fld_id_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
-                                                fld_date_modified_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
+                                                add_date_tmp = Format(CDate(drs_folders_tmp.Rows(0).Item(2).ToString), date_fmt_combo.Text)
+                                                infotot_tmp = drs_folders_tmp.Rows(0).Item(6).ToString
+                                                ffptot_tmp = drs_folders_tmp.Rows(0).Item(5).ToString
+                                                md5tot_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
+                                                volume_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
                                                 If drs_folders_tmp.Rows(0).Item(3).ToString = "True" Then
                                                     ' Assigning True to a Long stores -1, which
                                                     ' the grid cell gets back as a Boolean.
-                                                    fld_for_red_bk = True
+                                                    gen_ck_tmp = True
                                                 End If
                                             End If
                                         Catch ex As Exception
@@ -146,7 +146,7 @@ Partial Public Class mychecksums
                                             ' cell 14 (dgv3_col_msg) and cur_folder is cell 15
                                             ' (dgv3_col_fn). Format(0, "#") gives "", so zero
                                             ' counts show as blank cells.
-                                            .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(last_info_tbl, "#"), Format(file_cnt, "#"), Format(last_ffp_tbl, "#"), Format(last_md5_tbl, "#"), CBool(mycs_gen), fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, CBool(fld_for_red_bk), fld_date_modified_tmp, msg, cur_folder)
+                                            .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(last_info_tbl, "#"), Format(file_cnt, "#"), Format(last_ffp_tbl, "#"), Format(last_md5_tbl, "#"), CBool(mycs_gen), add_date_tmp, infotot_tmp, ffptot_tmp, md5tot_tmp, CBool(gen_ck_tmp), volume_tmp, msg, cur_folder)
                                         End With
                                         cnt += 1
                                     End If
@@ -181,22 +181,22 @@ Partial Public Class mychecksums
             Try
                 If last_ffp_tbl > 0 Or last_md5_tbl > 0 Then
                     'finish writing out last saved folder processed
-                    Dim fld_computer_tmp As String = ""
-                    Dim fld_user_tmp As String = ""
-                    Dim fld_date_created_tmp As String = ""
-                    Dim fld_date_modified_tmp As String = ""
-                    Dim fld_id_tmp As String = ""
-                    Dim fld_for_red_bk As Long = 0
+                    Dim ffptot_tmp As String = ""
+                    Dim infotot_tmp As String = ""
+                    Dim add_date_tmp As String = ""
+                    Dim volume_tmp As String = ""
+                    Dim md5tot_tmp As String = ""
+                    Dim gen_ck_tmp As Long = 0
                     Try
                         drs_folders_tmp = tad.GetDataForFolderName(strip_fld_root(cur_folder))
                         If drs_folders_tmp.Rows.Count > 0 Then
-                            fld_date_created_tmp = Format(CDate(drs_folders_tmp.Rows(0).Item(2).ToString), date_fmt_combo.Text)
-                            fld_user_tmp = drs_folders_tmp.Rows(0).Item(6).ToString
-                            fld_computer_tmp = drs_folders_tmp.Rows(0).Item(5).ToString
-                            fld_id_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
-                            fld_date_modified_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
+                            add_date_tmp = Format(CDate(drs_folders_tmp.Rows(0).Item(2).ToString), date_fmt_combo.Text)
+                            infotot_tmp = drs_folders_tmp.Rows(0).Item(6).ToString
+                            ffptot_tmp = drs_folders_tmp.Rows(0).Item(5).ToString
+                            md5tot_tmp = drs_folders_tmp.Rows(0).Item(4).ToString
+                            volume_tmp = drs_folders_tmp.Rows(0).Item(7).ToString
                             If drs_folders_tmp.Rows(0).Item(3).ToString = "True" Then
-                                fld_for_red_bk = True
+                                gen_ck_tmp = True
                             End If
                         End If
                     Catch ex As Exception
@@ -209,7 +209,7 @@ Partial Public Class mychecksums
                         ceiling = min_last_mod_date 'min_last_mod_date is really the bottom, the ceiling is max_last_mod_date
                     End If
                     With DataGridView3.Rows
-                        .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(last_info_tbl, "#"), Format(file_cnt, "#"), Format(last_ffp_tbl, "#"), Format(last_md5_tbl, "#"), CBool(mycs_gen), fld_date_created_tmp, fld_user_tmp, fld_computer_tmp, fld_id_tmp, CBool(fld_for_red_bk), fld_date_modified_tmp, msg, cur_folder)
+                        .Add(True, strip_fld_root(cur_folder), Format(ceiling, date_fmt_combo.Text), Format(last_info_tbl, "#"), Format(file_cnt, "#"), Format(last_ffp_tbl, "#"), Format(last_md5_tbl, "#"), CBool(mycs_gen), add_date_tmp, infotot_tmp, ffptot_tmp, md5tot_tmp, CBool(gen_ck_tmp), volume_tmp, msg, cur_folder)
                     End With
                     cnt += 1
                     'end handle last folder

@@ -283,11 +283,11 @@ Partial Public Class mychecksums
         Dim db_com As New MyChecksumsDataSet1TableAdapters.foldersTableAdapter
 
         Dim fullnm As String = DataGridView3.Rows(rw).Cells(1).Value
-        Dim date_fmt As String = ""
-        Dim db_fmt As String = ""
-        Dim orig_flds As String = ""
-        Dim status As String = ""
-        Dim extra As String = ""
+        Dim add_date As String = ""
+        Dim infotot As String = ""
+        Dim ffptot As String = ""
+        Dim md5tot As String = ""
+        Dim volume As String = ""
         Dim gen_ck As Long = 0
 
         Try
@@ -295,11 +295,11 @@ Partial Public Class mychecksums
             tbl = db_com.GetDataForFolderName(fullnm)
             If tbl.Rows.Count > 0 Then
                 'make sure that original foldername is in table of foldernames - should be...
-                date_fmt = Format(CDate(tbl.Rows(0).Item(2).ToString), date_fmt_combo.Text)
-                db_fmt = tbl.Rows(0).Item(6).ToString
-                orig_flds = tbl.Rows(0).Item(5).ToString
-                status = tbl.Rows(0).Item(4).ToString
-                extra = tbl.Rows(0).Item(7).ToString
+                add_date = Format(CDate(tbl.Rows(0).Item(2).ToString), date_fmt_combo.Text)
+                infotot = tbl.Rows(0).Item(6).ToString
+                ffptot = tbl.Rows(0).Item(5).ToString
+                md5tot = tbl.Rows(0).Item(4).ToString
+                volume = tbl.Rows(0).Item(7).ToString
                 ' A stored True becomes -1, matching the gen_ck convention.
                 If tbl.Rows(0).Item(3).ToString = "True" Then
                     gen_ck = -1
@@ -308,12 +308,12 @@ Partial Public Class mychecksums
         Catch ex As Exception
             DataGridView3.Rows(rw).Cells(dgv3_col_msg).Value = "error looking up new folder name in db"
         End Try
-        DataGridView3.Rows(rw).Cells(8).Value = date_fmt
-        DataGridView3.Rows(rw).Cells(9).Value = db_fmt
-        DataGridView3.Rows(rw).Cells(10).Value = orig_flds
-        DataGridView3.Rows(rw).Cells(11).Value = status
+        DataGridView3.Rows(rw).Cells(8).Value = add_date
+        DataGridView3.Rows(rw).Cells(9).Value = infotot
+        DataGridView3.Rows(rw).Cells(10).Value = ffptot
+        DataGridView3.Rows(rw).Cells(11).Value = md5tot
         DataGridView3.Rows(rw).Cells(12).Value = CBool(gen_ck)
-        DataGridView3.Rows(rw).Cells(13).Value = extra
+        DataGridView3.Rows(rw).Cells(13).Value = volume
     End Sub
     Private Sub DataGridView3_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView3.DragDrop
         last_lb2_drop_table = 0

@@ -151,7 +151,7 @@ Partial Public Class mychecksums
         Dim folderid As Long, lastname As String, fileexist As Long, filecount As Long
 
         Dim dStart As Date = Now()
-        Dim folder As String
+        Dim ffptot As String
         Dim rename_from_to_gen_file As String = ""
         Dim orig_fld As String, lastfilename As String, lastpath As String
 
@@ -165,12 +165,12 @@ Partial Public Class mychecksums
         fileexist = 0
         filecount = 0
         filedata = ""
-        folder = ""
-        Dim mydate As String = ""
-        Dim uid As Long = 0
-        Dim notes As String = ""
-        Dim size As String = ""
-        Dim newfiles As String = ""
+        ffptot = ""
+        Dim add_date As String = ""
+        Dim gen_ck As Long = 0
+        Dim infotot As String = ""
+        Dim md5tot As String = ""
+        Dim volume As String = ""
 
         If DataGridView3.Rows.Count = 0 Then
             Exit Sub
@@ -285,21 +285,21 @@ Partial Public Class mychecksums
                 orig_fld = dt.Rows.Item(0).Item(0).ToString
                 ' CDate throws if column 2 is not a date, and the error is reported as a database
                 ' read error.
-                mydate = Format(CDate(dt.Rows.Item(0).Item(2).ToString), date_fmt_combo.Text)
-                notes = dt.Rows.Item(0).Item(6).ToString
-                folder = dt.Rows.Item(0).Item(5).ToString
-                size = dt.Rows.Item(0).Item(4).ToString
-                newfiles = dt.Rows.Item(0).Item(7).ToString
+                add_date = Format(CDate(dt.Rows.Item(0).Item(2).ToString), date_fmt_combo.Text)
+                infotot = dt.Rows.Item(0).Item(6).ToString
+                ffptot = dt.Rows.Item(0).Item(5).ToString
+                md5tot = dt.Rows.Item(0).Item(4).ToString
+                volume = dt.Rows.Item(0).Item(7).ToString
                 If dt.Rows.Item(0).Item(3).ToString = "True" Then
                     ' Assigning True to a Long stores -1; cell 12 gets it back as a Boolean.
-                    uid = True
+                    gen_ck = True
                 End If
-                DataGridView3.Rows.Item(grid3_row).Cells(8).Value = mydate
-                DataGridView3.Rows.Item(grid3_row).Cells(9).Value = notes
-                DataGridView3.Rows.Item(grid3_row).Cells(10).Value = folder
-                DataGridView3.Rows.Item(grid3_row).Cells(11).Value = size
-                DataGridView3.Rows.Item(grid3_row).Cells(12).Value = CBool(uid)
-                DataGridView3.Rows.Item(grid3_row).Cells(13).Value = newfiles
+                DataGridView3.Rows.Item(grid3_row).Cells(8).Value = add_date
+                DataGridView3.Rows.Item(grid3_row).Cells(9).Value = infotot
+                DataGridView3.Rows.Item(grid3_row).Cells(10).Value = ffptot
+                DataGridView3.Rows.Item(grid3_row).Cells(11).Value = md5tot
+                DataGridView3.Rows.Item(grid3_row).Cells(12).Value = CBool(gen_ck)
+                DataGridView3.Rows.Item(grid3_row).Cells(13).Value = volume
             End If
         Catch ex As Exception
             DataGridView3.Rows.Item(grid3_row).Cells(dgv3_col_msg).Value = "error reading mychecksum database: " & ex.Message

@@ -172,8 +172,8 @@ Partial Public Class mychecksums
         'ge = greater than or equal to foldername
         Dim da As New MyChecksumsDataSet1TableAdapters.foldersTableAdapter
         Dim dt As DataTable
-        Dim p, pt, ss, scs, pe, sst5, sffp As String
-        Dim sa As Long
+        Dim p, add_date, infotot, ffptot, last_seen, md5tot, volume As String
+        Dim id As Long
         Dim max As Long
         Dim fos As String
         fos = ""
@@ -217,31 +217,31 @@ Partial Public Class mychecksums
                 Dim x As Long
                 For x = 0 To dt.Rows.Count - 1
                     p = dt.Rows(x)(0).ToString 'foldername
-                    sa = Val(dt.Rows(x)(1).ToString)
-                    pt = Format(CDate(dt.Rows(x)(2).ToString), date_fmt_combo.Text)
-                    ss = dt.Rows(x)(6).ToString
-                    scs = dt.Rows(x)(5).ToString
-                    sst5 = dt.Rows(x)(4).ToString
-                    sffp = dt.Rows(x)(7).ToString
-                    Dim sid As String
-                    sid = dt.Rows(x)(9).ToString
-                    ' A null end date becomes "" through ToString, so pe stays blank instead of
+                    id = Val(dt.Rows(x)(1).ToString)
+                    add_date = Format(CDate(dt.Rows(x)(2).ToString), date_fmt_combo.Text)
+                    infotot = dt.Rows(x)(6).ToString
+                    ffptot = dt.Rows(x)(5).ToString
+                    md5tot = dt.Rows(x)(4).ToString
+                    volume = dt.Rows(x)(7).ToString
+                    Dim subfolder As String
+                    subfolder = dt.Rows(x)(9).ToString
+                    ' A null end date becomes "" through ToString, so last_seen stays blank instead of
                     ' CDate failing.
                     If dt.Rows(x)(8).ToString > "" Then
-                        pe = Format(CDate(dt.Rows(x)(8).ToString), date_fmt_combo.Text)
+                        last_seen = Format(CDate(dt.Rows(x)(8).ToString), date_fmt_combo.Text)
                     Else
-                        pe = ""
+                        last_seen = ""
                     End If
-                    Dim isscan As Long
-                    isscan = 0
+                    Dim gen_ck As Long
+                    gen_ck = 0
                     If dt.Rows(x)(3).ToString = "True" Then
                         ' True stored in a Long becomes -1; the cell gets it back as a Boolean.
-                        isscan = True
+                        gen_ck = True
                     End If
-                    ' Column order matters elsewhere: column 9 gets sa, which delete passes as the
-                    ' id, and the trailing p fills column 10 (dgv4_col_orig_fld), the name used to
+                    ' Column order matters elsewhere: column 9 gets the id, which delete passes on,
+                    ' and the trailing p fills column 10 (dgv4_col_orig_fld), the name used to
                     ' restore a rejected rename and as the old name in the rename query.
-                    DataGridView4.Rows.Add(p, pt, ss, scs, sst5, CBool(isscan), sffp, sid, pe, sa, p)
+                    DataGridView4.Rows.Add(p, add_date, infotot, ffptot, md5tot, CBool(gen_ck), volume, subfolder, last_seen, id, p)
                 Next
                 Select Case mode
                     Case "g", "ge"

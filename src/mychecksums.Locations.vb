@@ -516,16 +516,16 @@ Partial Public Class mychecksums
 
         Dim cnt As Long
         Dim name As String
-        Dim modified_date_local As String
-        Dim size As Long
-        Dim seq As String
-        Dim status As String
-        Dim plc As String
+        Dim add_date As String
+        Dim id As Long
+        Dim infotot As String
+        Dim ffptot As String
+        Dim md5tot As String
         Dim foldersTableAdapter As New MyChecksumsDataSet1TableAdapters.foldersTableAdapter
         Dim last_seen As String
         Dim vol As String
-        Dim orig_fld As String
-        Dim temp_select As Long
+        Dim subfolder As String
+        Dim gen_ck As Long
 
         initial_cncl_view_volume()
         volume_cnt.Text = ""
@@ -560,15 +560,15 @@ Partial Public Class mychecksums
                     volume_cnt.Text = Format(cnt + 1, "#")
                     Application.DoEvents()
                     name = foldersDataTable.Rows(cnt).Item(0).ToString
-                    size = Val(foldersDataTable.Rows(cnt).Item(1).ToString)
+                    id = Val(foldersDataTable.Rows(cnt).Item(1).ToString)
                     ' CDate throws on an empty or unparsable date. The catch then stops the whole
                     ' listing, and the rows already added stay in the grid.
-                    modified_date_local = Format(CDate(foldersDataTable.Rows(cnt).Item(2).ToString), date_fmt_combo.Text)
-                    seq = foldersDataTable.Rows(cnt).Item(6).ToString
-                    status = foldersDataTable.Rows(cnt).Item(5).ToString
-                    plc = foldersDataTable.Rows(cnt).Item(4).ToString
+                    add_date = Format(CDate(foldersDataTable.Rows(cnt).Item(2).ToString), date_fmt_combo.Text)
+                    infotot = foldersDataTable.Rows(cnt).Item(6).ToString
+                    ffptot = foldersDataTable.Rows(cnt).Item(5).ToString
+                    md5tot = foldersDataTable.Rows(cnt).Item(4).ToString
                     vol = foldersDataTable.Rows(cnt).Item(7).ToString
-                    orig_fld = foldersDataTable.Rows(cnt).Item(9).ToString
+                    subfolder = foldersDataTable.Rows(cnt).Item(9).ToString
                     ' An empty last_seen is left blank instead of passing "" to CDate, which would
                     ' throw.
                     If foldersDataTable.Rows(cnt).Item(8).ToString > "" Then
@@ -579,14 +579,14 @@ Partial Public Class mychecksums
                     'convert the true in db to -1 to be displayed in select column
                     If foldersDataTable.Rows(cnt).Item(3).ToString = _
                                                                                      "True" Then
-                        temp_select = -1
+                        gen_ck = -1
                     Else
-                        temp_select = 0
+                        gen_ck = 0
                     End If
                     ' The values must follow the DataGridView4 column order. name is added twice
                     ' so that column 10 (dgv4_col_orig_fld) keeps the name as read from the db.
-                    DataGridView4.Rows.Add({name, modified_date_local, seq, status, plc, CBool(temp_select), vol, _
-                                                           orig_fld, last_seen, size _
+                    DataGridView4.Rows.Add({name, add_date, infotot, ffptot, md5tot, CBool(gen_ck), vol, _
+                                                           subfolder, last_seen, id _
                                                            , name})
                 Next
             End If
