@@ -12,8 +12,6 @@ Imports System.Collections.Generic
 Partial Public Class mychecksums
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Public work_folder As String = ""
     Dim db_lb As String = "mychecksums.sdf"
     Dim db_lb_info As String = "mychecksumsInfo.sdf"

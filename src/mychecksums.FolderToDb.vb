@@ -229,7 +229,7 @@ Partial Public Class mychecksums
         Dim volume_pk As String = ""
         Dim full_file As String
         Dim m_fn_without_ver As String
-        Dim male_fldname_with_no_root As String
+        Dim fldname_with_no_root As String
 
         mcs_committed = 0
         old_total_files = 0
@@ -244,7 +244,7 @@ Partial Public Class mychecksums
         insert_info = -1
 
         volume_pk = get_volume(fld, got_new_lines)
-        male_fldname_with_no_root = strip_fld_root(fld)
+        fldname_with_no_root = strip_fld_root(fld)
         pos = 1
         ' Counts the ";" characters in the already-handled list in Cells(dgv3_col_discard).
         Do While pos <> 0 'see if update has already been made to this folder - would expect no immediate update here but may be changes within files during the update
@@ -261,7 +261,7 @@ Partial Public Class mychecksums
         Try
             ' Any exception here, not only an existing row, switches to the update path below
             ' (force_file_update = -1).
-            foldersTableAdapter1.InsertQuery(male_fldname_with_no_root, post_date, mycs_gen, last_md5_tbl, last_ffp_tbl, last_info_tbl - update_folder_only, volume_pk, new_ver_scan_date, got_new_lines)
+            foldersTableAdapter1.InsertQuery(fldname_with_no_root, post_date, mycs_gen, last_md5_tbl, last_ffp_tbl, last_info_tbl - update_folder_only, volume_pk, new_ver_scan_date, got_new_lines)
 
             tot_folders = tot_folders + 1
             DataGridView3.Rows(grid3_row).Cells(8).Value = Format(post_date, date_fmt_combo.Text)
@@ -276,7 +276,7 @@ Partial Public Class mychecksums
         End Try
 
         Try
-            m_folders = foldersTableAdapter1.GetDataForFolderName(male_fldname_with_no_root)
+            m_folders = foldersTableAdapter1.GetDataForFolderName(fldname_with_no_root)
             Application.DoEvents()
             If m_folders.Rows.Count > 0 Then
                 ' Column 1 of the folder row is the key passed to every checksum and info row
@@ -452,7 +452,7 @@ Partial Public Class mychecksums
                         End If
                         ' New counts are added to the stored counts in items 4, 5 and 6 (md5, ffp,
                         ' info). Val treats an empty value as 0.
-                        foldersTableAdapter1.UpdateQuery(update_file, appndd_to_md5 + Val(m_folders.Rows(0).Item(4).ToString), appndd_to_ffp + Val(m_folders.Rows(0).Item(5).ToString), old_total_files + Val(m_folders.Rows(0).Item(6).ToString), volume_pk, new_ver_scan_date, got_new_lines, male_fldname_with_no_root)
+                        foldersTableAdapter1.UpdateQuery(update_file, appndd_to_md5 + Val(m_folders.Rows(0).Item(4).ToString), appndd_to_ffp + Val(m_folders.Rows(0).Item(5).ToString), old_total_files + Val(m_folders.Rows(0).Item(6).ToString), volume_pk, new_ver_scan_date, got_new_lines, fldname_with_no_root)
                         tot_folders = tot_folders + 1
                         DataGridView3.Rows(grid3_row).Cells(8).Value = Format(post_date, date_fmt_combo.Text)
                         DataGridView3.Rows(grid3_row).Cells(9).Value = Format(old_total_files + Val(m_folders.Rows(0).Item(6).ToString), "#")

@@ -4,15 +4,6 @@ Imports System.Security.Cryptography
 Partial Public Class mychecksums
     Inherits System.Windows.Forms.Form
 
-#Region "fields"
-
-
-    'column numbers in Setup Checksum DataGridView3
-
-    'columns in DataGridView4
-
-#End Region
-
 #Region "Volume"
 
     ''' <summary>
@@ -175,15 +166,15 @@ Partial Public Class mychecksums
     Public Sub load_db_add_for_rename(ByVal select_type As String)
         'select_type: load_db only process selected items, load_all process all items in DGV
 
-        Dim rene_msg As String
+        Dim rename_msg As String
 
         If select_type = "load_sel" Then
-            rene_msg = "Confirm Rename folder name in db for Selected rows based on generated files"
+            rename_msg = "Confirm Rename folder name in db for Selected rows based on generated files"
         Else
-            rene_msg = "Confirm Rename folder name in db for All rows in db based on generated files"
+            rename_msg = "Confirm Rename folder name in db for All rows in db based on generated files"
         End If
 
-        If MsgBox(rene_msg, MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
+        If MsgBox(rename_msg, MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
             Exit Sub
         End If
 

@@ -190,7 +190,7 @@ Partial Public Class mychecksums
         Dim iii As Integer = -1
         Dim prefix As String = ""
         Dim num As String = ""
-        Dim zzz As String = ""
+        Dim zeros As String = ""
         ' Scans right to left: the trailing run of digits becomes num, and everything from the
         ' first non-digit leftward becomes prefix, digits included.
         For i = Len(ovr_vol.Text) To 1 Step -1
@@ -213,9 +213,9 @@ Partial Public Class mychecksums
         Dim vol As String = Format(Val(num) + 1, "#")
         If Len(vol) >= Len(num) Then ovr_vol.Text = prefix & vol : Exit Sub
         For iii = 1 To Len(num) - Len(vol)
-            zzz = zzz & "0"
+            zeros = zeros & "0"
         Next
-        ovr_vol.Text = prefix & zzz & vol
+        ovr_vol.Text = prefix & zeros & vol
 
 
 

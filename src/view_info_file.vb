@@ -224,7 +224,7 @@ Public Class view_info_file
 
     ''' <summary>
     ''' Column col is matched in lower case. Arrays start at index 1; index 0 is unused. The words
-    ''' in rule5 are tried in order, so an earlier word wins over row order. If no row fits either
+    ''' in info_words are tried in order, so an earlier word wins over row order. If no row fits either
     ''' pass, row 0 is returned.
     ''' </summary>
     Public Function choose_info_file_to_display(ByVal dgv As System.Windows.Forms.DataGridView, ByVal col As Integer) As Long
@@ -236,42 +236,42 @@ Public Class view_info_file
         Dim pos_other As Long
         i = 0
 
-        Dim rule5(4) As String
-        rule5(1) = "-lb-"
-        rule5(2) = "info"
-        rule5(3) = "text"
-        rule5(4) = "txt.txt"
-        Dim rule8(7) As String
-        rule8(1) = "md5"
-        rule8(2) = "ffp"
-        rule8(3) = "fingerprint"
-        rule8(4) = "log"
-        rule8(5) = "_mychecksums.txt"
-        rule8(6) = "lbdir"
-        rule8(7) = "shntool"
+        Dim info_words(4) As String
+        info_words(1) = "-lb-"
+        info_words(2) = "info"
+        info_words(3) = "text"
+        info_words(4) = "txt.txt"
+        Dim not_info_words(7) As String
+        not_info_words(1) = "md5"
+        not_info_words(2) = "ffp"
+        not_info_words(3) = "fingerprint"
+        not_info_words(4) = "log"
+        not_info_words(5) = "_mychecksums.txt"
+        not_info_words(6) = "lbdir"
+        not_info_words(7) = "shntool"
         p = 1
-        'find first row whose name holds the current rule5 word and none of the rule8 words
+        'find first row whose name holds the current word of info_words and none of the not_info_words
         Do
             i = 0
             For i = 0 To dgv.Rows.Count - 1
-                pos_rule = InStr(1, LCase(dgv.Rows(i).Cells(col).Value), rule5(p))
+                pos_rule = InStr(1, LCase(dgv.Rows(i).Cells(col).Value), info_words(p))
                 If pos_rule > 0 Then
                     For j = 1 To 7
-                        pos_other = InStr(1, LCase(dgv.Rows(i).Cells(col).Value), rule8(j))
+                        pos_other = InStr(1, LCase(dgv.Rows(i).Cells(col).Value), not_info_words(j))
                         If pos_other > 0 Then Exit For
                     Next
-                    ' pos_other is still 0 only when the inner loop found none of the rule8 words.
+                    ' pos_other is still 0 only when the inner loop found none of the not_info_words.
                     If pos_other = 0 Then Return i
                 End If
             Next
             p = p + 1
         Loop Until p > 4
-        'otherwise first row whose name holds none of the rule8 words
+        'otherwise first row whose name holds none of the not_info_words
         For i = 0 To dgv.Rows.Count - 1
 
             p = 1
             Do
-                pos_rule = InStr(1, LCase(dgv.Rows(i).Cells(col).Value), rule8(p))
+                pos_rule = InStr(1, LCase(dgv.Rows(i).Cells(col).Value), not_info_words(p))
                 If pos_rule > 0 Then Exit Do
                 p = p + 1
             Loop Until p > 7
