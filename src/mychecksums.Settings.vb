@@ -117,39 +117,39 @@ Partial Public Class mychecksums 'give access to form code from other projects
         Try
             objReader = New System.IO.StreamReader(theFile)
             Dim line As String
-            Dim numb_of_eq As Long
-            Dim mystart As String
-            Dim mend As String
+            Dim eq_pos As Long
+            Dim setting_name As String
+            Dim setting_value As String
             Do While objReader.EndOfStream <> True
                 line = objReader.ReadLine
-                numb_of_eq = InStr(line, "=")
-                If numb_of_eq > 0 Then
+                eq_pos = InStr(line, "=")
+                If eq_pos > 0 Then
                     ' The line is split at the first "=" only, so a value may contain "=", e.g.
                     ' "getfilestart=a=b" gives the value "a=b". Lines without "=" and unknown keys
                     ' are skipped.
-                    mystart = Mid(line, 1, numb_of_eq - 1)
-                    mend = Mid(line, numb_of_eq + 1, Len(line) - numb_of_eq)
-                    Select Case mystart
-                        Case "getfilestart" : My.Settings.getfilestart = mend
-                        Case "ext_array" : My.Settings.ext_array = mend
+                    setting_name = Mid(line, 1, eq_pos - 1)
+                    setting_value = Mid(line, eq_pos + 1, Len(line) - eq_pos)
+                    Select Case setting_name
+                        Case "getfilestart" : My.Settings.getfilestart = setting_value
+                        Case "ext_array" : My.Settings.ext_array = setting_value
                         ' Val gives 0 for text that is not a number. The flags are written as -1
                         ' or 0, and any nonzero value loads as checked.
-                        Case "put_gen_in_other_folder" : My.Settings.put_gen_in_other_folder = Val(mend)
-                        Case "show_advanced_options_on_tabs" : My.Settings.show_advanced_options_on_tabs = Val(mend)
-                        Case "view_db_max_setting" : My.Settings.view_db_max_setting = Val(mend)
-                        Case "date_fmt" : My.Settings.date_fmt = Val(mend)
-                        Case "view_db_height" : My.Settings.view_db_height = Val(mend)
-                        Case "view_db_width" : My.Settings.view_db_width = Val(mend)
-                        Case "view_db_top" : My.Settings.view_db_top = Val(mend)
-                        Case "view_db_left" : My.Settings.view_db_left = Val(mend)
-                        Case "view_info_height" : My.Settings.view_info_height = Val(mend)
-                        Case "view_info_width" : My.Settings.view_info_width = Val(mend)
-                        Case "view_info_top" : My.Settings.view_info_top = Val(mend)
-                        Case "view_info_left" : My.Settings.view_info_left = Val(mend)
-                        Case "mcs_height" : My.Settings.mcs_height = Val(mend)
-                        Case "mcs_width" : My.Settings.mcs_width = Val(mend)
-                        Case "mcs_top" : My.Settings.mcs_top = Val(mend)
-                        Case "mcs_left" : My.Settings.mcs_left = Val(mend)
+                        Case "put_gen_in_other_folder" : My.Settings.put_gen_in_other_folder = Val(setting_value)
+                        Case "show_advanced_options_on_tabs" : My.Settings.show_advanced_options_on_tabs = Val(setting_value)
+                        Case "view_db_max_setting" : My.Settings.view_db_max_setting = Val(setting_value)
+                        Case "date_fmt" : My.Settings.date_fmt = Val(setting_value)
+                        Case "view_db_height" : My.Settings.view_db_height = Val(setting_value)
+                        Case "view_db_width" : My.Settings.view_db_width = Val(setting_value)
+                        Case "view_db_top" : My.Settings.view_db_top = Val(setting_value)
+                        Case "view_db_left" : My.Settings.view_db_left = Val(setting_value)
+                        Case "view_info_height" : My.Settings.view_info_height = Val(setting_value)
+                        Case "view_info_width" : My.Settings.view_info_width = Val(setting_value)
+                        Case "view_info_top" : My.Settings.view_info_top = Val(setting_value)
+                        Case "view_info_left" : My.Settings.view_info_left = Val(setting_value)
+                        Case "mcs_height" : My.Settings.mcs_height = Val(setting_value)
+                        Case "mcs_width" : My.Settings.mcs_width = Val(setting_value)
+                        Case "mcs_top" : My.Settings.mcs_top = Val(setting_value)
+                        Case "mcs_left" : My.Settings.mcs_left = Val(setting_value)
                     End Select
                 End If
             Loop
